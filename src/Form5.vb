@@ -11,7 +11,7 @@ Public Class Form5
     Private dSet As New DataSet("ＤＢ")
     Private dAdp2 As SqlCeDataAdapter
     Private dSet2 As New DataSet("ＤＢ２")
-    Private con As New SqlCeConnection("Data Source=norvavioDB.sdf")
+    Private con As New SqlCeConnection("Data Source=hirotypDB.sdf")
 
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
         ' Reset drops the previous user's table. Without it, Fill would add the new rows to the

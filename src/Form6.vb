@@ -6,7 +6,7 @@ Public Class Form6
     Dim dSet2 As New DataSet("ＤＢ２")
 
     'データベース
-    Dim con As New SqlCeConnection("Data Source=norvavioDB.sdf")
+    Dim con As New SqlCeConnection("Data Source=hirotypDB.sdf")
 
     ''' <summary>
     ''' Row index in t_マスタ shown in slots 1 to 5. A slot showing 新規 holds 0.

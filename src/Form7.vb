@@ -3,7 +3,7 @@ Public Class Form7
 
     Dim dAdp2 As SqlCeDataAdapter
     Dim dSet2 As New DataSet("ＤＢ２")
-    Dim con As New SqlCeConnection("Data Source=norvavioDB.sdf")
+    Dim con As New SqlCeConnection("Data Source=hirotypDB.sdf")
 
     Private Sub Button1_Click(sender As System.Object, e As System.EventArgs) Handles Button1.Click
         con.Open()
