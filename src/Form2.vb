@@ -44,9 +44,9 @@ Public Class Form2
             Dim targetFile As String
             For Each targetFile In Directory.GetFiles(pathn)
 
-                ' InStr is 1-based and "単語\" is 3 characters long, so Mid starting at encntnm + 3
+                ' InStr is 1-based and "単語" with its separator is 3 characters long, so Mid starting at encntnm + 3
                 ' keeps only the file name. For example, "C:\app\単語\abc.txt" becomes "abc.txt".
-                encntnm = InStr(targetFile, "単語\")
+                encntnm = InStr(targetFile, "単語" & IO.Path.DirectorySeparatorChar)
                 targetFile = Mid(targetFile, encntnm + 3, Len(targetFile))
                 Me.ComboBox1.Items.Add(targetFile)
             Next targetFile
@@ -224,15 +224,13 @@ Public Class Form2
             wkstr = "0"
         End If
         Wtext3 += wkstr
-        ' CheckBox6 is placed before CheckBox5, so character 5 is the lower row and character 6 is
-        ' the middle row of the right hand.
-        If Me.CheckBox6.Checked = True Then
+        If Me.CheckBox5.Checked = True Then
             wkstr = "1"
         Else
             wkstr = "0"
         End If
         Wtext3 += wkstr
-        If Me.CheckBox5.Checked = True Then
+        If Me.CheckBox6.Checked = True Then
             wkstr = "1"
         Else
             wkstr = "0"
@@ -411,7 +409,7 @@ Public Class Form2
             Dim targetFile As String
             For Each targetFile In Directory.GetFiles(pathn)
 
-                encntnm = InStr(targetFile, "長文\")
+                encntnm = InStr(targetFile, "長文" & IO.Path.DirectorySeparatorChar)
                 targetFile = Mid(targetFile, encntnm + 3, Len(targetFile))
                 Me.ComboBox2.Items.Add(targetFile)
 

@@ -1060,7 +1060,7 @@ Public Class Form3
 
         li_jyuudann = 0
         ls_key = ""
-        PictureBox1.Image = System.Drawing.Image.FromFile(CurDir() + "\太鼓.bmp")
+        PictureBox1.Image = System.Drawing.Image.FromFile(IO.Path.Combine(CurDir(), "太鼓.bmp"))
         For li_ix = 1 To gi_TaipLine_mojisu
 
             ' This collects the pending characters from left to right, together with their column
@@ -1162,16 +1162,16 @@ Public Class Form3
         ' picture is reset to the drum image every tick.
         If Mid(gs_AtacLine, 1, 1) = "*" Then
             My.Computer.Audio.Play(CurDir + "\サウンド\don.wav", AudioPlayMode.Background)
-            PictureBox1.Image = System.Drawing.Image.FromFile(CurDir() + "\アタック（S）.bmp")
+            PictureBox1.Image = System.Drawing.Image.FromFile(IO.Path.Combine(CurDir(), "アタック（S）.bmp"))
         End If
         If Mid(gs_AtacLine, 1, 1) = "＊" Then
             My.Computer.Audio.Play(CurDir + "\サウンド\don.wav", AudioPlayMode.Background)
-            PictureBox1.Image = System.Drawing.Image.FromFile(CurDir() + "\アタック（S）.bmp")
+            PictureBox1.Image = System.Drawing.Image.FromFile(IO.Path.Combine(CurDir(), "アタック（S）.bmp"))
         End If
         If DscbChak(Mid(gs_EnsyuTbl(gi_MotoPoint), 1, 1)) = 2 Then
             If Mid(gs_AtacLine, 1, 2) = " *" Then
                 My.Computer.Audio.Play(CurDir + "\サウンド\don.wav", AudioPlayMode.Background)
-                PictureBox1.Image = System.Drawing.Image.FromFile(CurDir() + "\アタック（S）.bmp")
+                PictureBox1.Image = System.Drawing.Image.FromFile(IO.Path.Combine(CurDir(), "アタック（S）.bmp"))
             End If
         End If
 

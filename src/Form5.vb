@@ -125,7 +125,7 @@ Public Class Form5
         dAdp = New SqlCeDataAdapter("SELECT nnm FROM uzTBL", con)
         dAdp.Fill(dSet, "t_ユーザ")
         ComboBox1.DataSource = dSet.Tables("t_ユーザ")
-        ComboBox1.DisplayMember = "ネーム"
+        ComboBox1.DisplayMember = "nnm"
         ' Starts on the user chosen in Form1's combo box.
         ComboBox1.Text = Form1.ComboBox1.Text
         con.Close()

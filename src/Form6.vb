@@ -158,6 +158,7 @@ Public Class Form6
             Button5.Text = "新規"
             wk_i5 = 0
         End If
+        con.Close()
 
     End Sub
 
@@ -273,10 +274,9 @@ Public Class Form6
                 Form2.CheckBox5.Checked = False
                 Form2.CheckBox4.Checked = False
             Else
-                ' Column 3 is a string of "0"/"1" flags. Positions 1 to 5 map to CheckBox1, 2, 3,
-                ' 6 and 5, so the 4th character sets CheckBox6, not CheckBox4. Mid is 1-based and
-                ' returns "" past the end of the string, so a short string leaves the missing
-                ' positions unchecked.
+                ' Column 3 is a string of "0"/"1" flags. Positions 1 to 6 map to CheckBox1 to 6.
+                ' Mid is 1-based and returns "" past the end of the string, so a short string
+                ' leaves the missing positions unchecked.
                 If Mid(dSet2.Tables("t_マスタ").Rows(wk_i1)(3), 1, 1) = "1" Then
                     Form2.CheckBox1.Checked = True
                 Else
@@ -293,14 +293,19 @@ Public Class Form6
                     Form2.CheckBox3.Checked = False
                 End If
                 If Mid(dSet2.Tables("t_マスタ").Rows(wk_i1)(3), 4, 1) = "1" Then
-                    Form2.CheckBox6.Checked = True
+                    Form2.CheckBox4.Checked = True
                 Else
-                    Form2.CheckBox6.Checked = False
+                    Form2.CheckBox4.Checked = False
                 End If
                 If Mid(dSet2.Tables("t_マスタ").Rows(wk_i1)(3), 5, 1) = "1" Then
                     Form2.CheckBox5.Checked = True
                 Else
                     Form2.CheckBox5.Checked = False
+                End If
+                If Mid(dSet2.Tables("t_マスタ").Rows(wk_i1)(3), 6, 1) = "1" Then
+                    Form2.CheckBox6.Checked = True
+                Else
+                    Form2.CheckBox6.Checked = False
                 End If
             End If
 
@@ -708,6 +713,22 @@ Public Class Form6
     End Sub
 
     Private Sub Button8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button8.Click
+        Dim wk_chk() As CheckBox = {CheckBox1, CheckBox2, CheckBox3, CheckBox4, CheckBox5}
+        Dim wk_btn() As Button = {Button1, Button2, Button3, Button4, Button5}
+        Dim wk_row() As Integer = {wk_i1, wk_i2, wk_i3, wk_i4, wk_i5}
+        Dim wk_i As Integer
 
+        con.Open()
+        ' A ticked slot that holds an exercise is passed: its 削除フラグ becomes '1', and the steps
+        ' of Form1 and the copy for new users, which read only del='0', skip it.
+        For wk_i = 0 To 4
+            If wk_chk(wk_i).Checked = True And wk_btn(wk_i).Text = "更新" Then
+                Dim cmd As New SqlCeCommand("UPDATE mstTBL SET del='1' WHERE nnm=@nnm AND ksu=@ksu", con)
+                cmd.Parameters.AddWithValue("@nnm", Label5.Text)
+                cmd.Parameters.AddWithValue("@ksu", dSet2.Tables("t_マスタ").Rows(wk_row(wk_i))(1))
+                cmd.ExecuteNonQuery()
+            End If
+        Next
+        con.Close()
     End Sub
 End Class
