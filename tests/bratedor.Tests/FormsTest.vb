@@ -93,11 +93,14 @@ Public MustInherit Class FormsTest
     ''' </summary>
     Protected Shared Function Answer(dialog As Form, reply As Action, action As Action) As Integer
         Dim shown As Integer = 0
+        Dim replying As Boolean = False
         Meanwhile(Sub()
-                      If dialog.Visible Then
+                      If dialog.Visible And Not replying Then
+                          replying = True
                           shown += 1
                           reply()
                           dialog.Close()
+                          replying = False
                       End If
                   End Sub, action)
         Return shown
@@ -126,5 +129,20 @@ Public MustInherit Class FormsTest
     Protected Sub Decide(name As String)
         Forms.Form1.ComboBox1.Text = name
         Raise(Forms.Form1, "Button9_Click")
+    End Sub
+
+    ''' <summary>
+    ''' Presses ③タイピング, which fills the typing screen's labels and, the key being
+    ''' unregistered, refuses to open it; then opens the typing screen as a registered key would.
+    ''' </summary>
+    Protected Sub OpenTyping()
+        Assert.Equal({"キーを取得し登録してください。"}, MessagesOf(Sub() Raise(Forms.Form1, "Button3_Click")))
+        Forms.Form3.Show()
+    End Sub
+
+    ''' <summary>Types text into the typing screen and presses Enter.</summary>
+    Protected Sub Type(text As String)
+        Forms.Form3.TextBox1.Text = text
+        Raise(Forms.Form3, "TextBox1_KeyUp", New KeyEventArgs(Keys.Enter))
     End Sub
 End Class
