@@ -93,16 +93,22 @@ Public MustInherit Class FormsTest
     ''' </summary>
     Protected Shared Function Answer(dialog As Form, reply As Action, action As Action) As Integer
         Dim shown As Integer = 0
-        Dim replying As Boolean = False
+        Dim waiting As Boolean = False
+        Dim onShow As EventHandler = Sub()
+                                         If dialog.Visible Then
+                                             shown += 1
+                                             waiting = True
+                                         End If
+                                     End Sub
+        AddHandler dialog.VisibleChanged, onShow
         Meanwhile(Sub()
-                      If dialog.Visible And Not replying Then
-                          replying = True
-                          shown += 1
+                      If waiting Then
+                          waiting = False
                           reply()
                           dialog.Close()
-                          replying = False
                       End If
                   End Sub, action)
+        RemoveHandler dialog.VisibleChanged, onShow
         Return shown
     End Function
 
