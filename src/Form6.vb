@@ -18,7 +18,7 @@ Public Class Form6
     Dim wk_i5 As Integer
 
     ''' <summary>
-    ''' gl_SyokiPage is 1 while page one is shown. gl_LastPage is 1 once a short page has been
+    ''' gl_SyokiPage is 1 while page one is shown. gl_LastPage is 1 while a short page is
     ''' shown. gl_GenPage is the index just past the last row shown. gl_LastHasu is the number of
     ''' filled slots on a short page, used to step back from it.
     ''' </summary>
@@ -517,6 +517,7 @@ Public Class Form6
 
                 wk_s = wk_s + 5
                 gl_GenPage = wk_i       ''現在処理している場所
+                gl_LastPage = 0
             Else
                 gl_LastPage = 1
 
@@ -629,14 +630,9 @@ Public Class Form6
 
             wk_s = wk_s + 5
             gl_GenPage = wk_i       ''現在処理している場所
-            ' gl_LastPage is set here only when exactly one row is left after this page. In every
-            ' other case the page is just marked as not the first.
-            If wk_i = dSet2.Tables("t_マスタ").Rows.Count - 1 Then   ''演習が最後の場合、次の行数が数にての１引いて同数ならば
-                gl_LastPage = 1
-            Else
-                gl_SyokiPage = 0
-
-            End If
+            ' A full page reached by 次頁 is neither the first nor a short last one.
+            gl_LastPage = 0
+            gl_SyokiPage = 0
         Else
             gl_LastPage = 1
             ' A start index above 4 means this short page is not page one.

@@ -101,12 +101,14 @@ Public MustInherit Class FormsTest
                                          End If
                                      End Sub
         AddHandler dialog.VisibleChanged, onShow
+        ' A close can come before the dialog's loop is ready for it, so it is repeated each tick
+        ' until the dialog is gone.
         Meanwhile(Sub()
                       If waiting Then
                           waiting = False
                           reply()
-                          dialog.Close()
                       End If
+                      If dialog.Visible And Not waiting Then dialog.Close()
                   End Sub, action)
         RemoveHandler dialog.VisibleChanged, onShow
         Return shown
@@ -115,10 +117,11 @@ Public MustInherit Class FormsTest
     ''' <summary>Runs an action, pressing OK on each message box that it shows; returns their texts.</summary>
     Protected Shared Function MessagesOf(action As Action) As List(Of String)
         Dim texts As New List(Of String)
+        Dim seen As New HashSet(Of Form)
         Meanwhile(Sub()
                       For Each open As Form In Application.OpenForms.Cast(Of Form)().ToList()
                           If open.GetType().Name = "MessageBoxForm" Then
-                              texts.Add(CStr(open.GetType().GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(open)))
+                              If seen.Add(open) Then texts.Add(CStr(open.GetType().GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(open)))
                               open.Close()
                           End If
                       Next
