@@ -439,6 +439,7 @@ Public Class Form1
         Form2.Label13.Text = gt_Name
         Form2.Label5.Text = Label6.Text
         Form2.Label10.Text = "一時的演習"
+        gi_JKaisuS = gi_JKaisu   'この演習は次の実習回数で行う
         Form2.Label14.Text = Microsoft.VisualBasic.Right("000" & gi_JKaisuS + 1, 3)
         gi_TapSu = 0
         If gi_keteiClick = 0 Then

@@ -82,16 +82,18 @@ Public Class ExerciseEditorTests
     Public Sub ContinueCopiesTheLastOneOffToTheNextSession()
         StartMain()
         Decide("はなこ")
-        MakeOneOff()
-        OpenTyping()
-        Assert.Equal("あ", CType(Field(Forms.Form3, "gs_EnsyuTbl"), String())(0))
-        Raise(Forms.Form3, "Button1_Click")
-        Raise(Forms.Form3, "Button2_Click")
-        Assert.Equal("0", Query("SELECT mstkbn FROM rkTBL WHERE jsu='001'").Rows(0)(0))
+        For Each oneOff As Boolean In {False, True}
+            If oneOff Then MakeOneOff()
+            OpenTyping()
+            Raise(Forms.Form3, "Button1_Click")
+            Raise(Forms.Form3, "Button2_Click")
+            Forms.Form3 = Nothing
+        Next
+        Assert.Equal({"1", "0"}, Query("SELECT mstkbn FROM rkTBL ORDER BY jsu").Rows.Cast(Of DataRow).Select(Function(r) r(0)))
 
         Raise(Forms.Form1, "Button2_Click")
         Dim rows As DataTable = Query("SELECT * FROM tepTBL ORDER BY ksu")
-        Assert.Equal({"001", "002"}, rows.Rows.Cast(Of DataRow).Select(Function(r) r("ksu")))
+        Assert.Equal({"002", "003"}, rows.Rows.Cast(Of DataRow).Select(Function(r) r("ksu")))
         Assert.Equal(rows.Rows(0).ItemArray.Skip(2).Take(11), rows.Rows(1).ItemArray.Skip(2).Take(11))
         Assert.Equal("一時的演習", Forms.Form1.Label1.Text)
     End Sub
