@@ -1,11 +1,11 @@
 Public Class ExerciseEditorTests
     Inherits FormsTest
 
-    ''' <summary>Presses ①演習選択（一時的）and saves a one-off exercise of the kana row あ.</summary>
-    Private Sub MakeOneOff()
+    ''' <summary>Presses ①演習選択（一時的）and saves a one-off exercise of one kana row box.</summary>
+    Private Sub MakeOneOff(kana As CheckBox)
         Answer(Forms.Form2,
                Sub()
-                   Forms.Form2.CheckBox7.Checked = True
+                   kana.Checked = True
                    Raise(Forms.Form2, "Button1_Click")
                End Sub,
                Sub() Raise(Forms.Form1, "Button1_Click"))
@@ -64,13 +64,8 @@ Public Class ExerciseEditorTests
     Public Sub OneOffExerciseReplacesTheSessionsRowAndShowsOnTheMainWindow()
         StartMain()
         Decide("はなこ")
-        MakeOneOff()
-        Answer(Forms.Form2,
-               Sub()
-                   Forms.Form2.CheckBox8.Checked = True
-                   Raise(Forms.Form2, "Button1_Click")
-               End Sub,
-               Sub() Raise(Forms.Form1, "Button1_Click"))
+        MakeOneOff(Forms.Form2.CheckBox7)
+        MakeOneOff(Forms.Form2.CheckBox8)
 
         Dim rows As DataTable = Query("SELECT nnm, ksu, knatxt, txtstmi FROM tepTBL")
         Assert.Equal(1, rows.Rows.Count)
@@ -83,7 +78,7 @@ Public Class ExerciseEditorTests
         StartMain()
         Decide("はなこ")
         For Each oneOff As Boolean In {False, True}
-            If oneOff Then MakeOneOff()
+            If oneOff Then MakeOneOff(Forms.Form2.CheckBox7)
             OpenTyping()
             Raise(Forms.Form3, "Button1_Click")
             Raise(Forms.Form3, "Button2_Click")
