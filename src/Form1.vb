@@ -427,6 +427,8 @@ Public Class Form1
         Form2.CheckBox19.Checked = False
         Form2.CheckBox20.Checked = False
         Form2.CheckBox21.Checked = False
+        Form2.CheckBox22.Checked = False
+        Form2.CheckBox27.Checked = False
         Form2.CheckBox23.Checked = False
         Form2.CheckBox24.Checked = False
         Form2.CheckBox25.Checked = False

@@ -121,6 +121,7 @@ Public Class Form5
         ' gi_start is the row index of the first session on the current page. It moves only in
         ' steps of 42 and never goes below 0.
         gi_start = 0
+        dSet.Reset()
         con.Open()
         dAdp = New SqlCeDataAdapter("SELECT nnm FROM uzTBL", con)
         dAdp.Fill(dSet, "t_ユーザ")

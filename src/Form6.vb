@@ -252,6 +252,8 @@ Public Class Form6
             Form2.CheckBox19.Checked = False
             Form2.CheckBox20.Checked = False
             Form2.CheckBox21.Checked = False
+            Form2.CheckBox22.Checked = False
+            Form2.CheckBox27.Checked = False
             Form2.CheckBox23.Checked = False
             Form2.CheckBox24.Checked = False
             Form2.CheckBox25.Checked = False
@@ -326,10 +328,12 @@ Public Class Form6
                 Form2.CheckBox19.Checked = False
                 Form2.CheckBox20.Checked = False
                 Form2.CheckBox21.Checked = False
+                Form2.CheckBox22.Checked = False
+                Form2.CheckBox27.Checked = False
 
             Else
 
-                ' Column 4 positions 1 to 16 map in order to CheckBox7 through CheckBox22.
+                ' Column 4 positions 1 to 16 map in order to CheckBox7 through CheckBox22, position 17 to CheckBox27.
                 If Mid(dSet2.Tables("t_マスタ").Rows(wk_i1)(4), 1, 1) = "1" Then
                     Form2.CheckBox7.Checked = True
                 Else
@@ -409,6 +413,11 @@ Public Class Form6
                     Form2.CheckBox22.Checked = True
                 Else
                     Form2.CheckBox22.Checked = False
+                End If
+                If Mid(dSet2.Tables("t_マスタ").Rows(wk_i1)(4), 17, 1) = "1" Then
+                    Form2.CheckBox27.Checked = True
+                Else
+                    Form2.CheckBox27.Checked = False
                 End If
             End If
 

@@ -42,29 +42,39 @@ Public Class ExerciseEditorTests
     Public Sub DetailShowsTheExerciseAndUpdatesIt()
         StartMain()
         Decide("はなこ")
+        Execute("UPDATE mstTBL SET knatxt=@p0 WHERE nnm='はなこ' AND ksu='0002'", "00000000000000011000")
         Dim shown As Object() = Nothing
+        Dim leftover As New List(Of Boolean)
+        Dim lastRows As Action = Sub() leftover.AddRange({Forms.Form2.CheckBox22.Checked, Forms.Form2.CheckBox27.Checked})
         Answer(Forms.Form6,
                Sub()
                    Answer(Forms.Form2,
                           Sub()
                               shown = {Forms.Form2.Label5.Text, Forms.Form2.Label10.Text, Forms.Form2.Button1.Text,
-                                       Forms.Form2.CheckBox4.Checked, Forms.Form2.CheckBox5.Checked, Forms.Form2.CheckBox6.Checked}
+                                       Forms.Form2.CheckBox4.Checked, Forms.Form2.CheckBox5.Checked, Forms.Form2.CheckBox6.Checked,
+                                       Forms.Form2.CheckBox22.Checked, Forms.Form2.CheckBox27.Checked}
                               Forms.Form2.CheckBox6.Checked = True
                               Raise(Forms.Form2, "Button1_Click")
                           End Sub,
                           Sub() Raise(Forms.Form6, "Button2_Click"))
+                   ' 詳細 of 0001, whose kana flags are all 0; then 新規 in a blank slot after 0002 again.
+                   Answer(Forms.Form2, lastRows, Sub() Raise(Forms.Form6, "Button1_Click"))
+                   Answer(Forms.Form2, Sub() Return, Sub() Raise(Forms.Form6, "Button2_Click"))
+                   Raise(Forms.Form6, "Button7_Click")
+                   Answer(Forms.Form2, lastRows, Sub() Raise(Forms.Form6, "Button1_Click"))
                End Sub,
                Sub() Raise(Forms.Form1, "Button8_Click"))
 
-        Assert.Equal({"0002", "右手中段の練習", "更　　新", False, True, False}, shown)
-        Assert.Equal("000011", Query("SELECT alftxtflg FROM mstTBL WHERE nnm='はなこ' AND ksu='0002'").Rows(0)(0))
+        Assert.Equal({"0002", "右手中段の練習", "更　　新", False, True, False, True, True}, shown)
+        Assert.Equal({"000011", "00000000000000011000"}, Query("SELECT alftxtflg, knatxt FROM mstTBL WHERE nnm='はなこ' AND ksu='0002'").Rows(0).ItemArray)
+        Assert.Equal({False, False, False, False}, leftover)
     End Sub
 
     <Fact>
     Public Sub OneOffExerciseReplacesTheSessionsRowAndShowsOnTheMainWindow()
         StartMain()
         Decide("はなこ")
-        MakeOneOff(Forms.Form2.CheckBox7)
+        MakeOneOff(Forms.Form2.CheckBox27)
         MakeOneOff(Forms.Form2.CheckBox8)
 
         Dim rows As DataTable = Query("SELECT nnm, ksu, knatxt, txtstmi FROM tepTBL")

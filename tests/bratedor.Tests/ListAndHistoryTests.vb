@@ -22,12 +22,13 @@ Public Class ListAndHistoryTests
         Next
         Execute("INSERT INTO rkTBL VALUES ('たろう', '001', '20261201', '1', '0001', '10000', '100', '0', '', '', '', 60, 30, 2, 1)")
 
-        Dim users As String() = Nothing
+        Dim users As New List(Of String())
+        Dim listUsers As Action = Sub() users.Add(Forms.Form5.ComboBox1.Items.Cast(Of Object).Select(Function(item) Forms.Form5.ComboBox1.GetItemText(item)).ToArray())
+        Answer(Forms.Form5, listUsers, Sub() Raise(Forms.Form1, "Button5_Click"))
         Dim pages As New List(Of Object)
         Answer(Forms.Form5,
                Sub()
-                   Dim box As ComboBox = Forms.Form5.ComboBox1
-                   users = box.Items.Cast(Of Object).Select(Function(item) box.GetItemText(item)).ToArray()
+                   listUsers()
                    Raise(Forms.Form5, "Button1_Click")
                    pages.Add(CType(Field(Forms.Form5, "dSet2"), DataSet).Tables("t_履歴").Rows.Cast(Of DataRow).Select(Function(r) r("nnm")).Distinct().ToArray())
                    For Each button As String In {"Button3_Click", "Button3_Click", "Button2_Click", "Button2_Click"}
@@ -37,7 +38,7 @@ Public Class ListAndHistoryTests
                End Sub,
                Sub() Raise(Forms.Form1, "Button5_Click"))
 
-        Assert.Equal({"たろう", "はなこ"}, users)
+        Assert.Equal({New String() {"たろう", "はなこ"}, New String() {"たろう", "はなこ"}}, users)
         Assert.Equal({New Object() {"はなこ"}, 42, 42, 0, 0}, pages)
     End Sub
 
