@@ -251,6 +251,7 @@ Public Class Form1
                 dAdp.Fill(dSet2, "q_マスタ")
                 gi_MaxKaisu = dSet2.Tables("q_マスタ").Rows.Count - 1
 
+                gi_GenKaisu = 0        '開始回数（保存した演習がなければ先頭）
                 For iTop = 0 To dSet2.Tables("q_マスタ").Rows.Count - 1
                     If dSet2.Tables("q_マスタ").Rows(iTop).Item(0) = dSet1.Tables("t_ユーザ").Rows(0).Item(1) Then
                         gi_GenKaisu = iTop

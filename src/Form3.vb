@@ -203,8 +203,8 @@ Public Class Form3
             Label41.Text = ""
             Label42.Text = ""
             Label43.Text = ""
-            If System.IO.File.Exists(ls_CheckDir & "\コメント\アルファベット,dat") Then
-                content = Microsoft.VisualBasic.FileIO.FileSystem.ReadAllText(ls_CheckDir & "\コメント\アルファベット,dat", System.Text.Encoding.Default)
+            If System.IO.File.Exists(ls_CheckDir & "\コメント\アルファベット.dat") Then
+                content = Microsoft.VisualBasic.FileIO.FileSystem.ReadAllText(ls_CheckDir & "\コメント\アルファベット.dat", System.Text.Encoding.Default)
                 lines = content.Split(vbNewLine)
                 For li_ix = 0 To lines.Length - 1
                     Select Case li_ix
@@ -307,8 +307,8 @@ Public Class Form3
             Label41.Text = ""
             Label42.Text = ""
             Label43.Text = ""
-            If System.IO.File.Exists(ls_CheckDir & "\コメント\かな,dat") Then
-                content = Microsoft.VisualBasic.FileIO.FileSystem.ReadAllText(ls_CheckDir & "\コメント\かな,dat", System.Text.Encoding.Default)
+            If System.IO.File.Exists(ls_CheckDir & "\コメント\かな.dat") Then
+                content = Microsoft.VisualBasic.FileIO.FileSystem.ReadAllText(ls_CheckDir & "\コメント\かな.dat", System.Text.Encoding.Default)
                 lines = content.Split(vbNewLine)
                 For li_ix = 0 To lines.Length - 1
                     Select Case li_ix
@@ -853,6 +853,9 @@ Public Class Form3
 
         End If
         myGraphics3.DrawString(gs_AtacLine, myFont, Brushes.Brown, 0, 0)
+        myGraphics.Dispose()
+        myGraphics3.Dispose()
+        myGraphics4.Dispose()
 
         ' Position 1 is already on screen, so the next tick brings character 2.
         gi_EnsyuTbl_Point = 1
@@ -1034,8 +1037,8 @@ Public Class Form3
         Dim li_atacpoint(0 To 20) As Integer
         lo_now = Now()
         lo_ts = lo_now.Subtract(D1_Start)
-        ' Elapsed minutes, with seconds as a fraction: 2 min 30 s gives 2.5.
-        gi_JtaipHun = lo_ts.Minutes + (lo_ts.Seconds / 60)
+        ' Elapsed minutes, with seconds as a fraction: 2 min 30 s gives 2.5, 1 h 2 min gives 62.
+        gi_JtaipHun = Int(lo_ts.TotalMinutes) + (lo_ts.Seconds / 60)
         Label27.Text = Format(((gi_RuikeJikan / 60) + gi_JtaipHun), "00.0")
         Label5.Text = Format(gi_JtaipHun, "00.0")
         ls_Seikai = ""
@@ -1206,7 +1209,6 @@ Public Class Form3
                     gs_TaipLine = Mid(gs_TaipLine, 3, gi_TaipLine_mojisu - 1) & "  "
                     ls_Seikai = "･･"
                     gs_EnsyuString = Mid((gs_EnsyuString), 15, (gi_TaipLine_mojisu - 1) * 7) & Space(6) & "0" & Space(6) & "0"
-                    gi_TaipLine_mojisu = gi_TaipLine_mojisu + 1
                     gs_AtacLine = Mid(gs_AtacLine, 3, gi_TaipLine_mojisu - 2) & ls_Seikai
                 Else
                     ls_Seikai = "・"
@@ -1222,7 +1224,7 @@ Public Class Form3
                     gs_TaipLine = Mid(gs_TaipLine, 2, gi_TaipLine_mojisu - 1) & Mid((gs_EnsyuTbl(gi_MotoPoint)), gi_EnsyuTbl_Point, 1)
                     ls_Seikai = "!"
                     gs_AtacLine = Mid(gs_AtacLine, 2, gi_TaipLine_mojisu - 1) & ls_Seikai
-                    gs_EnsyuString = Mid(gs_EnsyuString, 8, (gi_TaipLine_mojisu - 1) * 7) & Microsoft.VisualBasic.Right("000" & gi_MotoPoint, 3) & Microsoft.VisualBasic.Right("000" & gi_EnsyuTbl_Point, 3) & "0"
+                    gs_EnsyuString = Mid(gs_EnsyuString, 8, (gi_TaipLine_mojisu - 1) * 7) & Microsoft.VisualBasic.Right("000" & gi_MotoPoint, 3) & Microsoft.VisualBasic.Right("000" & gi_EnsyuTbl_Point, 3) & "1"
                 Else
                     ' This is the mirror case: a half-width character enters while a full-width
                     ' column leaves. Two half-width columns are appended and the count rises by
@@ -1239,16 +1241,20 @@ Public Class Form3
                         gs_TaipLine = Mid(gs_TaipLine, 2, gi_TaipLine_mojisu - 1) & Mid((gs_EnsyuTbl(gi_MotoPoint) & " "), gi_EnsyuTbl_Point, 2)
                         gs_EnsyuString = Mid((gs_EnsyuString), 8, (gi_TaipLine_mojisu - 1) * 7) & Microsoft.VisualBasic.Right("000" & gi_MotoPoint, 3) & Microsoft.VisualBasic.Right("000" & gi_EnsyuTbl_Point, 3) & "1" _
                                        & Space(6) & "0"
+                        ' gs_EnsyuString is shifted above, so the branches below keep its first cells
+                        ' and write the two new ones again.
                         If Mid(gs_EnsyuTbl(gi_MotoPoint) & " ", gi_EnsyuTbl_Point + 1, 2) = " " Then
                             ls_Seikai = "!･"
-                            gs_EnsyuString = Mid((gs_EnsyuString), 8, (gi_TaipLine_mojisu - 1) * 7) & Microsoft.VisualBasic.Right("000" & gi_MotoPoint, 3) & Microsoft.VisualBasic.Right("000" & gi_EnsyuTbl_Point, 3) & "1" _
+                            gs_EnsyuString = Mid((gs_EnsyuString), 1, (gi_TaipLine_mojisu - 1) * 7) & Microsoft.VisualBasic.Right("000" & gi_MotoPoint, 3) & Microsoft.VisualBasic.Right("000" & gi_EnsyuTbl_Point, 3) & "1" _
                                           & Space(6) & "0"
                         Else
                             ' Both half-width characters are pending, so two cells are written,
-                            ' the second with the position plus one.
+                            ' the second with the position plus one, and the next tick goes on
+                            ' after the second.
                             ls_Seikai = "!!"
-                            gs_EnsyuString = Mid((gs_EnsyuString), 8, (gi_TaipLine_mojisu - 1) * 7) & Microsoft.VisualBasic.Right("000" & gi_MotoPoint, 3) & Microsoft.VisualBasic.Right("000" & gi_EnsyuTbl_Point, 3) & "1" _
+                            gs_EnsyuString = Mid((gs_EnsyuString), 1, (gi_TaipLine_mojisu - 1) * 7) & Microsoft.VisualBasic.Right("000" & gi_MotoPoint, 3) & Microsoft.VisualBasic.Right("000" & gi_EnsyuTbl_Point, 3) & "1" _
                                           & Microsoft.VisualBasic.Right("000" & gi_MotoPoint, 3) & Microsoft.VisualBasic.Right("000" & gi_EnsyuTbl_Point + 1, 3) & "1"
+                            gi_EnsyuTbl_Point = gi_EnsyuTbl_Point + 1
                         End If
                         gs_AtacLine = Mid(gs_AtacLine, 2, gi_TaipLine_mojisu - 1) & ls_Seikai
                         gi_TaipLine_mojisu = gi_TaipLine_mojisu + 1
@@ -1324,6 +1330,9 @@ Public Class Form3
         Next
 
         myGraphics3.DrawString(gs_AtacLine, myFont, Brushes.Brown, 0, 0)
+        myGraphics2.Dispose()
+        myGraphics3.Dispose()
+        myGraphics4.Dispose()
     End Sub
 
     ''' <summary>

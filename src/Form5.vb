@@ -17,11 +17,13 @@ Public Class Form5
         ' Reset drops the previous user's table. Without it, Fill would add the new rows to the
         ' existing t_履歴 and mix users.
         dSet2.Reset()
+        ' This handler draws the first page, so paging starts again from there.
+        gi_start = 0
         con.Open()
         ' Rows come in jsu order, so the pages follow that order.
         dAdp2 = New SqlCeDataAdapter("SELECT * FROM rkTBL WHERE nnm = @nnm ORDER BY jsu", con)
         dAdp2.SelectCommand.Parameters.AddWithValue("@nnm", ComboBox1.Text)
-        ' Button2 and Button3 page through this table, so this handler has to run before them.
+        ' Button2 and Button3 page through this table, so they do nothing until this handler has run.
         dAdp2.Fill(dSet2, "t_履歴")
 
         Dim g As Graphics
@@ -104,7 +106,8 @@ Public Class Form5
             g.DrawString(dSet2.Tables("t_履歴").Rows(i)(2), fnt, Brushes.Brown, 100 + 5 + i * 15, 400 + 15 + 35, sf)
             '３．３．１．　６．　タイピング時間
             j = dSet2.Tables("t_履歴").Rows(i)(11) / 6
-            If i + 1 <= dSet2.Tables("t_履歴").Rows.Count - 1 Then
+            ' The time line joins only sessions shown on this page.
+            If i + 1 <= ki Then
                 '３．３．１．　６．　タイピング時間
                 ji = dSet2.Tables("t_履歴").Rows(i + 1)(11) / 6
                 ' Joins the top of session i's time point to session i + 1's, both at x = 116 + 15
@@ -133,6 +136,7 @@ Public Class Form5
     End Sub
 
     Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click
+        If dSet2.Tables("t_履歴") Is Nothing Then Exit Sub
         Dim g As Graphics
         Dim i, j, ji, ki As Integer
         Dim fnt As New Font("ＭＳ ゴシック", 10, FontStyle.Regular)
@@ -223,6 +227,7 @@ Public Class Form5
     End Sub
 
     Private Sub Button3_Click(sender As Object, e As EventArgs) Handles Button3.Click
+        If dSet2.Tables("t_履歴") Is Nothing Then Exit Sub
         Dim g As Graphics
         Dim i, j, ji, ki As Integer
         Dim fnt As New Font("ＭＳ ゴシック", 10, FontStyle.Regular)
@@ -277,7 +282,8 @@ Public Class Form5
         End If
 
         ki = dSet2.Tables("t_履歴").Rows.Count - 1 - gi_start
-        If ki < 0 Then ki = 0
+        ' With no rows, ki stays -1 and the loop draws nothing.
+        If ki < 0 Then ki = -1
         ' A page holds at most 42 sessions, indexes 0 to 41.
         If ki > 41 Then ki = 41
 

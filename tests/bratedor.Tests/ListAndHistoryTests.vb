@@ -24,22 +24,36 @@ Public Class ListAndHistoryTests
 
         Dim users As New List(Of String())
         Dim listUsers As Action = Sub() users.Add(Forms.Form5.ComboBox1.Items.Cast(Of Object).Select(Function(item) Forms.Form5.ComboBox1.GetItemText(item)).ToArray())
-        Answer(Forms.Form5, listUsers, Sub() Raise(Forms.Form1, "Button5_Click"))
+        ' 次 and 前 before 表示 have nothing to page through.
+        Answer(Forms.Form5,
+               Sub()
+                   listUsers()
+                   Raise(Forms.Form5, "Button3_Click")
+                   Raise(Forms.Form5, "Button2_Click")
+               End Sub,
+               Sub() Raise(Forms.Form1, "Button5_Click"))
         Dim pages As New List(Of Object)
         Answer(Forms.Form5,
                Sub()
                    listUsers()
                    Raise(Forms.Form5, "Button1_Click")
                    pages.Add(CType(Field(Forms.Form5, "dSet2"), DataSet).Tables("t_履歴").Rows.Cast(Of DataRow).Select(Function(r) r("nnm")).Distinct().ToArray())
-                   For Each button As String In {"Button3_Click", "Button3_Click", "Button2_Click", "Button2_Click"}
+                   For Each button As String In {"Button3_Click", "Button3_Click", "Button2_Click", "Button2_Click", "Button3_Click"}
                        Raise(Forms.Form5, button)
+                       pages.Add(Field(Forms.Form5, "gi_start"))
+                   Next
+                   ' Another user's chart starts on its first page; one with no sessions has none.
+                   For Each name As String In {"たろう", "じろう"}
+                       Forms.Form5.ComboBox1.Text = name
+                       Raise(Forms.Form5, "Button1_Click")
+                       Raise(Forms.Form5, "Button3_Click")
                        pages.Add(Field(Forms.Form5, "gi_start"))
                    Next
                End Sub,
                Sub() Raise(Forms.Form1, "Button5_Click"))
 
         Assert.Equal({New String() {"たろう", "はなこ"}, New String() {"たろう", "はなこ"}}, users)
-        Assert.Equal({New Object() {"はなこ"}, 42, 42, 0, 0}, pages)
+        Assert.Equal({New Object() {"はなこ"}, 42, 42, 0, 0, 42, 0, 0}, pages)
     End Sub
 
     <Fact>

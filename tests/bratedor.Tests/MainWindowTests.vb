@@ -50,13 +50,17 @@ Public Class MainWindowTests
         Assert.Equal("0001", Forms.Form1.Label6.Text)
         Assert.Equal(CStr(master.Rows(0)(2)), Forms.Form1.Label1.Text)
 
-        ' After a session of exercise 0003 and a restart, the same name resumes there.
-        Execute("UPDATE uzTBL SET ksu='0003', jsu='004'")
+        ' After a session of exercise 0003 and a restart, the same name resumes there; a name
+        ' that has typed nothing starts at the first exercise.
+        Decide("たろう")
+        Execute("UPDATE uzTBL SET ksu='0003', jsu='004' WHERE nnm='はなこ'")
         Forms.Form1 = Nothing
         StartMain()
         Decide("はなこ")
         Assert.Equal("0003", Forms.Form1.Label6.Text)
         Assert.Equal(CStr(master.Rows(2)(2)), Forms.Form1.Label1.Text)
+        Decide("たろう")
+        Assert.Equal("0001", Forms.Form1.Label6.Text)
         Assert.Equal(5, Query("SELECT * FROM mstTBL WHERE nnm='はなこ'").Rows.Count)
     End Sub
 

@@ -73,19 +73,44 @@ Public Class TypingTests
         Type("A")
         Tick()
 
-        ' Two and a half minutes on, past the planned minute: the end sound plays once.
+        ' An hour and two and a half minutes on, past the planned minute: the end sound plays once.
         Dim started As Reflection.FieldInfo = GetType(Global.bratedor.Form3).GetField("D1_Start", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
-        started.SetValue(Forms.Form3, Now.AddSeconds(-150))
+        started.SetValue(Forms.Form3, Now.AddSeconds(-3750))
         Tick()
         Assert.Equal(1, Field(Forms.Form3, "gi_TaipEnd"))
         Raise(Forms.Form3, "Button2_Click")
 
         Dim session As Object() = Query("SELECT * FROM rkTBL").Rows(0).ItemArray
         Assert.Equal({"はなこ", "001", Now.ToString("yyyyMMdd"), "1", "0001", "10000", "100", "0", "", "", ""}, session.Take(11))
-        Assert.InRange(CDbl(session(11)), 150, 152)
+        Assert.InRange(CDbl(session(11)), 3750, 3752)
         Assert.Equal({1L, 0L, 0L}, session.Skip(12))
         Assert.Equal({"はなこ", "0001", "001", 1L}, Query("SELECT * FROM uzTBL").Rows(0).ItemArray)
         Assert.False(Forms.Form3.Visible)
+    End Sub
+
+    <Fact>
+    Public Sub MixedWidthWordsKeepTheLineItsCellsAndItsWidthInStep()
+        IO.File.WriteAllText("単語\混合.txt", "あ AB", New Text.UTF8Encoding(True))
+        Execute("INSERT INTO mstTBL VALUES ('マスタ', '0006', '0', '000000', '00000000000000000000', '100', '混合.txt', '', '', '0', '単語', '5', '0')")
+        Choose(6)
+        OpenTyping()
+        Raise(Forms.Form3, "Button1_Click")
+
+        ' Half-width AB comes in while full-width columns leave, and あ while half-width ones leave.
+        For i As Integer = 1 To 40
+            Tick()
+            Dim line As String = CStr(Field(Forms.Form3, "gs_TaipLine"))
+            Dim cells As String = CStr(Field(Forms.Form3, "gs_EnsyuString"))
+            Assert.Equal(line.Length, Field(Forms.Form3, "gi_TaipLine_mojisu"))
+            Assert.Equal(line.Length * 7, cells.Length)
+            Assert.Equal(20, line.Sum(Function(c) Forms.Form3.DscbChak(c)))
+            Assert.DoesNotContain("BB", line)
+            For k As Integer = 0 To line.Length - 1
+                If line(k) <> " "c And line(k) <> "　"c Then
+                    Assert.Equal(line(k), Drill()(CInt(cells.Substring(k * 7, 3)))(CInt(cells.Substring(k * 7 + 3, 3)) - 1))
+                End If
+            Next
+        Next
     End Sub
 
     <Fact>
