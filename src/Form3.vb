@@ -1239,20 +1239,16 @@ Public Class Form3
 
                     Else
                         gs_TaipLine = Mid(gs_TaipLine, 2, gi_TaipLine_mojisu - 1) & Mid((gs_EnsyuTbl(gi_MotoPoint) & " "), gi_EnsyuTbl_Point, 2)
-                        gs_EnsyuString = Mid((gs_EnsyuString), 8, (gi_TaipLine_mojisu - 1) * 7) & Microsoft.VisualBasic.Right("000" & gi_MotoPoint, 3) & Microsoft.VisualBasic.Right("000" & gi_EnsyuTbl_Point, 3) & "1" _
-                                       & Space(6) & "0"
-                        ' gs_EnsyuString is shifted above, so the branches below keep its first cells
-                        ' and write the two new ones again.
                         If Mid(gs_EnsyuTbl(gi_MotoPoint) & " ", gi_EnsyuTbl_Point + 1, 2) = " " Then
                             ls_Seikai = "!･"
-                            gs_EnsyuString = Mid((gs_EnsyuString), 1, (gi_TaipLine_mojisu - 1) * 7) & Microsoft.VisualBasic.Right("000" & gi_MotoPoint, 3) & Microsoft.VisualBasic.Right("000" & gi_EnsyuTbl_Point, 3) & "1" _
+                            gs_EnsyuString = Mid((gs_EnsyuString), 8, (gi_TaipLine_mojisu - 1) * 7) & Microsoft.VisualBasic.Right("000" & gi_MotoPoint, 3) & Microsoft.VisualBasic.Right("000" & gi_EnsyuTbl_Point, 3) & "1" _
                                           & Space(6) & "0"
                         Else
                             ' Both half-width characters are pending, so two cells are written,
                             ' the second with the position plus one, and the next tick goes on
                             ' after the second.
                             ls_Seikai = "!!"
-                            gs_EnsyuString = Mid((gs_EnsyuString), 1, (gi_TaipLine_mojisu - 1) * 7) & Microsoft.VisualBasic.Right("000" & gi_MotoPoint, 3) & Microsoft.VisualBasic.Right("000" & gi_EnsyuTbl_Point, 3) & "1" _
+                            gs_EnsyuString = Mid((gs_EnsyuString), 8, (gi_TaipLine_mojisu - 1) * 7) & Microsoft.VisualBasic.Right("000" & gi_MotoPoint, 3) & Microsoft.VisualBasic.Right("000" & gi_EnsyuTbl_Point, 3) & "1" _
                                           & Microsoft.VisualBasic.Right("000" & gi_MotoPoint, 3) & Microsoft.VisualBasic.Right("000" & gi_EnsyuTbl_Point + 1, 3) & "1"
                             gi_EnsyuTbl_Point = gi_EnsyuTbl_Point + 1
                         End If

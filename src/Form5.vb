@@ -282,8 +282,7 @@ Public Class Form5
         End If
 
         ki = dSet2.Tables("t_履歴").Rows.Count - 1 - gi_start
-        ' With no rows, ki stays -1 and the loop draws nothing.
-        If ki < 0 Then ki = -1
+        ' With no rows, ki is -1 and the loop draws nothing.
         ' A page holds at most 42 sessions, indexes 0 to 41.
         If ki > 41 Then ki = 41
 
