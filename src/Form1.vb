@@ -20,7 +20,6 @@ Public Class Form1
 
     Dim dSet As New DataSet("ＤＢ")
     Dim dSet2 As New DataSet("ＤＢ２")
-    Dim dTbl As DataTable
 
     Dim con As New SqlCeConnection("Data Source=hirotypDB.sdf")
 
@@ -145,7 +144,7 @@ Public Class Form1
         Dim dSet3 As New DataSet("ＤＢ３")
 
         Dim iTop As Integer
-        Dim i_flg As Integer
+        Dim i_ix As Integer
 
         gi_keteiClick = 1
 
@@ -160,7 +159,6 @@ Public Class Form1
         dAdp.Fill(dSet1, "t_ユーザ")
 
 
-        dTbl = dSet1.Tables(0)
         If dSet1.Tables("t_ユーザ").Rows.Count = 0 Then
             If gt_Name = "マスタ" Then
                 gt_FL = 1   'マスタ追加
@@ -178,39 +176,39 @@ Public Class Form1
             Case 2  'マスタからユーザレコードの追加
                 dAdp = New SqlCeDataAdapter("SELECT * FROM mstTBL WHERE nnm='マスタ' AND del='0' ORDER BY ksu", con)
                 dAdp.Fill(dSet3, "t_マスタ")
-                Dim name1, cdat, fisnm, opnm, split, mcomnt, mcomnt2, bcom As String
-                Dim cdat1, worka, hstk, table, ikasu As String
+                Dim nnm, ksu, del, alftxtflg, knatxt, txtknd, tngnm As String
+                Dim bunnm, txtnm, rndkbn, txtstmi, typmm, spdkbn As String
 
                 '---------------------------------------------
-                For i_flg = 0 To dSet3.Tables("t_マスタ").Rows.Count - 1
-                    name1 = gt_Name
-                    cdat = dSet3.Tables("t_マスタ").Rows(i_flg).Item(1)
-                    fisnm = dSet3.Tables("t_マスタ").Rows(i_flg).Item(2)
-                    worka = dSet3.Tables("t_マスタ").Rows(i_flg).Item(3)
-                    opnm = dSet3.Tables("t_マスタ").Rows(i_flg).Item(4)
-                    split = dSet3.Tables("t_マスタ").Rows(i_flg).Item(5)
-                    mcomnt = dSet3.Tables("t_マスタ").Rows(i_flg).Item(6)
-                    mcomnt2 = dSet3.Tables("t_マスタ").Rows(i_flg).Item(7)
-                    bcom = dSet3.Tables("t_マスタ").Rows(i_flg).Item(8)
-                    hstk = dSet3.Tables("t_マスタ").Rows(i_flg).Item(9)
-                    table = dSet3.Tables("t_マスタ").Rows(i_flg).Item(10)             'C-Tオペレータテーブル
-                    cdat1 = dSet3.Tables("t_マスタ").Rows(i_flg).Item(11)
-                    ikasu = dSet3.Tables("t_マスタ").Rows(i_flg).Item(12)
+                For i_ix = 0 To dSet3.Tables("t_マスタ").Rows.Count - 1
+                    nnm = gt_Name
+                    ksu = dSet3.Tables("t_マスタ").Rows(i_ix).Item(1)
+                    del = dSet3.Tables("t_マスタ").Rows(i_ix).Item(2)
+                    alftxtflg = dSet3.Tables("t_マスタ").Rows(i_ix).Item(3)
+                    knatxt = dSet3.Tables("t_マスタ").Rows(i_ix).Item(4)
+                    txtknd = dSet3.Tables("t_マスタ").Rows(i_ix).Item(5)
+                    tngnm = dSet3.Tables("t_マスタ").Rows(i_ix).Item(6)
+                    bunnm = dSet3.Tables("t_マスタ").Rows(i_ix).Item(7)
+                    txtnm = dSet3.Tables("t_マスタ").Rows(i_ix).Item(8)
+                    rndkbn = dSet3.Tables("t_マスタ").Rows(i_ix).Item(9)
+                    txtstmi = dSet3.Tables("t_マスタ").Rows(i_ix).Item(10)
+                    typmm = dSet3.Tables("t_マスタ").Rows(i_ix).Item(11)
+                    spdkbn = dSet3.Tables("t_マスタ").Rows(i_ix).Item(12)
 
                     Dim cm As New SqlCeCommand("INSERT INTO mstTBL VALUES" & "(@p1,@p2,@p3,@p4,@p5,@p6,@p7,@p8,@p9,@p10,@p11,@p12,@p13)", con)
-                    cm.Parameters.AddWithValue("@p1", name1)
-                    cm.Parameters.AddWithValue("@p2", cdat)
-                    cm.Parameters.AddWithValue("@p3", fisnm)
-                    cm.Parameters.AddWithValue("@p4", worka)
-                    cm.Parameters.AddWithValue("@p5", opnm)
-                    cm.Parameters.AddWithValue("@p6", split)
-                    cm.Parameters.AddWithValue("@p7", mcomnt)
-                    cm.Parameters.AddWithValue("@p8", mcomnt2)
-                    cm.Parameters.AddWithValue("@p9", bcom)
-                    cm.Parameters.AddWithValue("@p10", hstk)
-                    cm.Parameters.AddWithValue("@p11", table)
-                    cm.Parameters.AddWithValue("@p12", cdat1)
-                    cm.Parameters.AddWithValue("@p13", ikasu)
+                    cm.Parameters.AddWithValue("@p1", nnm)
+                    cm.Parameters.AddWithValue("@p2", ksu)
+                    cm.Parameters.AddWithValue("@p3", del)
+                    cm.Parameters.AddWithValue("@p4", alftxtflg)
+                    cm.Parameters.AddWithValue("@p5", knatxt)
+                    cm.Parameters.AddWithValue("@p6", txtknd)
+                    cm.Parameters.AddWithValue("@p7", tngnm)
+                    cm.Parameters.AddWithValue("@p8", bunnm)
+                    cm.Parameters.AddWithValue("@p9", txtnm)
+                    cm.Parameters.AddWithValue("@p10", rndkbn)
+                    cm.Parameters.AddWithValue("@p11", txtstmi)
+                    cm.Parameters.AddWithValue("@p12", typmm)
+                    cm.Parameters.AddWithValue("@p13", spdkbn)
                     cm.ExecuteNonQuery()
 
                 Next
@@ -226,19 +224,14 @@ Public Class Form1
 
                 '-------ユーザーテーブルに書き出し登録------
 
-                name1 = gt_Name
-                cdat = "0000"
-                fisnm = "000"
-                worka = 0
-
                 gi_TapSu = 0     '打点数
                 gi_JKaisu = 0    '実習回数
                 gi_JKaisuS = 0   '実績一欄実習回数
                 Dim cm1 As New SqlCeCommand("INSERT INTO uzTBL VALUES" & "(@p1,@p2,@p3,@p4)", con)
-                cm1.Parameters.AddWithValue("@p1", name1)
-                cm1.Parameters.AddWithValue("@p2", cdat)
-                cm1.Parameters.AddWithValue("@p3", fisnm)
-                cm1.Parameters.AddWithValue("@p4", worka)
+                cm1.Parameters.AddWithValue("@p1", gt_Name)
+                cm1.Parameters.AddWithValue("@p2", "0000")
+                cm1.Parameters.AddWithValue("@p3", "000")
+                cm1.Parameters.AddWithValue("@p4", "0")
                 cm1.ExecuteNonQuery()
                 '--------ここまで----------
             Case 3
@@ -350,8 +343,8 @@ Public Class Form1
 
         '-------実習回数０の場合テンプレートマスタから抜き出し------その他は圧縮テーブルから抜き出し
         Dim jsu As String
-        Dim name1, cdat, fisnm, opnm, split, mcomnt, mcomnt2, bcom As String
-        Dim cdat1, worka, hstk, table, ikasu As String
+        Dim nnm, ksu, del, alftxtflg, knatxt, txtknd, tngnm As String
+        Dim bunnm, txtnm, rndkbn, txtstmi, typmm, spdkbn As String
 
         jsu = Microsoft.VisualBasic.Right("000" & gi_JKaisu, 3)
 
@@ -367,35 +360,35 @@ Public Class Form1
                 dAdp2.SelectCommand.Parameters.AddWithValue("@jsu", jsu)
                 dAdp2.Fill(dSet4, "t_一時的マスタ")
 
-                name1 = gt_Name
-                cdat = Microsoft.VisualBasic.Right("000" & (CInt(dSet4.Tables("t_一時的マスタ").Rows(0).Item(1)) + 1), 3)
-                fisnm = dSet4.Tables("t_一時的マスタ").Rows(0).Item(2)
-                worka = dSet4.Tables("t_一時的マスタ").Rows(0).Item(3)
-                opnm = dSet4.Tables("t_一時的マスタ").Rows(0).Item(4)
-                split = dSet4.Tables("t_一時的マスタ").Rows(0).Item(5)
-                mcomnt = dSet4.Tables("t_一時的マスタ").Rows(0).Item(6)
-                mcomnt2 = dSet4.Tables("t_一時的マスタ").Rows(0).Item(7)
-                bcom = dSet4.Tables("t_一時的マスタ").Rows(0).Item(8)
-                hstk = dSet4.Tables("t_一時的マスタ").Rows(0).Item(9)
-                table = dSet4.Tables("t_一時的マスタ").Rows(0).Item(10)             'C-Tオペレータテーブル
-                cdat1 = dSet4.Tables("t_一時的マスタ").Rows(0).Item(11)
-                ikasu = dSet4.Tables("t_一時的マスタ").Rows(0).Item(12)
+                nnm = gt_Name
+                ksu = Microsoft.VisualBasic.Right("000" & (CInt(dSet4.Tables("t_一時的マスタ").Rows(0).Item(1)) + 1), 3)
+                del = dSet4.Tables("t_一時的マスタ").Rows(0).Item(2)
+                alftxtflg = dSet4.Tables("t_一時的マスタ").Rows(0).Item(3)
+                knatxt = dSet4.Tables("t_一時的マスタ").Rows(0).Item(4)
+                txtknd = dSet4.Tables("t_一時的マスタ").Rows(0).Item(5)
+                tngnm = dSet4.Tables("t_一時的マスタ").Rows(0).Item(6)
+                bunnm = dSet4.Tables("t_一時的マスタ").Rows(0).Item(7)
+                txtnm = dSet4.Tables("t_一時的マスタ").Rows(0).Item(8)
+                rndkbn = dSet4.Tables("t_一時的マスタ").Rows(0).Item(9)
+                txtstmi = dSet4.Tables("t_一時的マスタ").Rows(0).Item(10)
+                typmm = dSet4.Tables("t_一時的マスタ").Rows(0).Item(11)
+                spdkbn = dSet4.Tables("t_一時的マスタ").Rows(0).Item(12)
 
                 cm = New SqlCeCommand("INSERT INTO tepTBL VALUES" &
                 "(@p1,@p2,@p3,@p4,@p5,@p6,@p7,@p8,@p9,@p10,@p11,@p12,@p13)", con)
-                cm.Parameters.AddWithValue("@p1", name1)
-                cm.Parameters.AddWithValue("@p2", cdat)
-                cm.Parameters.AddWithValue("@p3", fisnm)
-                cm.Parameters.AddWithValue("@p4", worka)
-                cm.Parameters.AddWithValue("@p5", opnm)
-                cm.Parameters.AddWithValue("@p6", split)
-                cm.Parameters.AddWithValue("@p7", mcomnt)
-                cm.Parameters.AddWithValue("@p8", mcomnt2)
-                cm.Parameters.AddWithValue("@p9", bcom)
-                cm.Parameters.AddWithValue("@p10", hstk)
-                cm.Parameters.AddWithValue("@p11", table)
-                cm.Parameters.AddWithValue("@p12", cdat1)
-                cm.Parameters.AddWithValue("@p13", ikasu)
+                cm.Parameters.AddWithValue("@p1", nnm)
+                cm.Parameters.AddWithValue("@p2", ksu)
+                cm.Parameters.AddWithValue("@p3", del)
+                cm.Parameters.AddWithValue("@p4", alftxtflg)
+                cm.Parameters.AddWithValue("@p5", knatxt)
+                cm.Parameters.AddWithValue("@p6", txtknd)
+                cm.Parameters.AddWithValue("@p7", tngnm)
+                cm.Parameters.AddWithValue("@p8", bunnm)
+                cm.Parameters.AddWithValue("@p9", txtnm)
+                cm.Parameters.AddWithValue("@p10", rndkbn)
+                cm.Parameters.AddWithValue("@p11", txtstmi)
+                cm.Parameters.AddWithValue("@p12", typmm)
+                cm.Parameters.AddWithValue("@p13", spdkbn)
                 cm.ExecuteNonQuery()
                 Label1.Text = "一時的演習"
             End If
