@@ -178,7 +178,7 @@ Public Class Form3
 
 
         Label5.Text = "00.0"
-        Label27.Text = Format((gi_RuikeJikan / 60), "00.0")
+        Label27.Text = Format(gi_RuikeJikan / 60, "00.0")
         ' Speed codes set both the interval and the slider position. Any other code keeps 3000 ms
         ' and the slider's designer value.
         Select Case dSet3.Tables("q_マスタ").Rows(0).Item(12)
@@ -741,7 +741,7 @@ Public Class Form3
 
         ' The initial line width follows the first entry. The start button sets it again from the
         ' starting entry.
-        If DscbChak(Mid((gs_EnsyuTbl(0)), 1, 1)) = 2 Then
+        If DscbChak(Mid(gs_EnsyuTbl(0), 1, 1)) = 2 Then
             gs_AtacLine = "・・・・・・・・・・"
             gi_TaipLine_mojisu = 10
             gs_TaipLine = "　　　　　　　　　　"
@@ -802,7 +802,7 @@ Public Class Form3
             gs_EnsyuString = Space(140)
 
         End If
-        gs_TaipLine = Mid(gs_TaipLine, 2, gi_TaipLine_mojisu - 1) & Mid((gs_EnsyuTbl(gi_MotoPoint)), gi_EnsyuIx, 1)
+        gs_TaipLine = Mid(gs_TaipLine, 2, gi_TaipLine_mojisu - 1) & Mid(gs_EnsyuTbl(gi_MotoPoint), gi_EnsyuIx, 1)
         ' Each display column has a 7-character cell in gs_EnsyuString: a 3-digit entry index, a
         ' 3-digit character position, then a flag where "1" means the character is still to be
         ' typed. Entry 12, first character, pending, gives "0120011". Shifting the line drops the
@@ -811,16 +811,15 @@ Public Class Form3
 
 
         'PictureBox4
-        Dim TbrushRed As Brush = Brushes.Red
         Dim myGraphics4 As Graphics = PictureBox4.CreateGraphics
         myGraphics4.Clear(Color.White)
         ' Hint for the starting entry: romaji (1) or kana reading (2). A value of 0 shows nothing.
         Select Case gi_yomisw
             Case 1
 
-                myGraphics4.DrawString(gs_EnsyuTbl_roma(gi_MotoPoint), myFont1, TbrushRed, 0, 0)
+                myGraphics4.DrawString(gs_EnsyuTbl_roma(gi_MotoPoint), myFont1, Brushes.Red, 0, 0)
             Case 2
-                myGraphics4.DrawString(gs_EnsyuTbl_yomi(gi_MotoPoint), myFont1, TbrushRed, 0, 0)
+                myGraphics4.DrawString(gs_EnsyuTbl_yomi(gi_MotoPoint), myFont1, Brushes.Red, 0, 0)
         End Select
         Select Case gi_yomisw
             Case 1
@@ -881,7 +880,7 @@ Public Class Form3
         ' The text is submitted only when Enter is pressed again with unchanged text. Half-width
         ' text is submitted on the first Enter.
         If e.KeyCode = Keys.Enter Then
-            If DscbChak(Mid((TextBox1.Text), 1, 1)) = 2 Then
+            If DscbChak(Mid(TextBox1.Text, 1, 1)) = 2 Then
                 If gs_SaveText = TextBox1.Text.Replace(vbNewLine, "") Then
                     gi_KanjiEnter = 1
                 Else
@@ -916,20 +915,16 @@ Public Class Form3
     ''' </summary>
     Private Sub Button2_Click(sender As System.Object, e As System.EventArgs) Handles Button2.Click
         Dim rkcmd As System.Data.SqlServerCe.SqlCeCommand
-        Dim ls_monogatari As String
-        Dim ls_monogatari2 As String
-        Dim ls_monogatari3 As String '開始日時取得用変数
-        Dim ls_monogatari4 As String
-        Dim ls_monogatari5 As String
+        Dim ls_nnm As String
+        Dim ls_jsu As String
+        Dim ls_ymd As String
+        Dim ls_mstksu As String
         Dim ls_mojisyubetu As String
         Dim ls_handsyubetu As String
 
         Dim li_ix As Integer
 
         Dim ld_taipjikan_mm As Double
-        Dim ld_seikaikaisu As Double
-        Dim ld_gokaikaisu As Double
-        Dim ld_rosukaisu As Double
         Timer1.Enabled = False
 
         con.Open()
@@ -939,12 +934,11 @@ Public Class Form3
 
             Timer1.Enabled = False
             'rkTBL
-            ls_monogatari = Label17.Text
-            ls_monogatari2 = Label20.Text
+            ls_nnm = Label17.Text
+            ls_jsu = Label20.Text
             ' The date is stored as yyyyMMdd text, taken from the first start time.
-            ls_monogatari3 = D1_Start.Year & Microsoft.VisualBasic.Right("0" & D1_Start.Month, 2) & Microsoft.VisualBasic.Right("0" & D1_Start.Day, 2)
-            ls_monogatari4 = gs_Mastkubun
-            ls_monogatari5 = Label19.Text
+            ls_ymd = D1_Start.Year & Microsoft.VisualBasic.Right("0" & D1_Start.Month, 2) & Microsoft.VisualBasic.Right("0" & D1_Start.Day, 2)
+            ls_mstksu = Label19.Text
 
             ls_mojisyubetu = ""
 
@@ -964,40 +958,35 @@ Public Class Form3
 
             Next
 
-            Dim li_rand As String
-            li_rand = gs_rand
-            Dim ls_bangou As String
-            Dim ls_type As String
+            Dim ls_tngnm As String
+            Dim ls_bunnm As String
             Dim ls_path As String
 
-            ls_bangou = dSet3.Tables("q_マスタ").Rows(0).Item(6)
-            ls_type = dSet3.Tables("q_マスタ").Rows(0).Item(7)
+            ls_tngnm = dSet3.Tables("q_マスタ").Rows(0).Item(6)
+            ls_bunnm = dSet3.Tables("q_マスタ").Rows(0).Item(7)
             ls_path = dSet3.Tables("q_マスタ").Rows(0).Item(8)
 
             ' Time is stored in seconds, so 2.5 minutes is saved as 150. Load sums this column and
             ' divides by 60 for the total-time label.
             ld_taipjikan_mm = gi_JtaipHun * 60
-            ld_seikaikaisu = gi_SeikaiKaisu
-            ld_gokaikaisu = gi_GokaiKaisu
-            ld_rosukaisu = gi_RosuKaisu
 
 
             rkcmd = New System.Data.SqlServerCe.SqlCeCommand("INSERT INTO rkTBL VALUES(@p1,@p2,@p3,@p4,@p5,@p6,@p7,@p8,@p9,@p10,@p11,@p12,@p13,@p14,@p15)", con)
-            rkcmd.Parameters.AddWithValue("@p1", ls_monogatari)
-            rkcmd.Parameters.AddWithValue("@p2", ls_monogatari2)
-            rkcmd.Parameters.AddWithValue("@p3", ls_monogatari3)
-            rkcmd.Parameters.AddWithValue("@p4", ls_monogatari4)
-            rkcmd.Parameters.AddWithValue("@p5", ls_monogatari5)
+            rkcmd.Parameters.AddWithValue("@p1", ls_nnm)
+            rkcmd.Parameters.AddWithValue("@p2", ls_jsu)
+            rkcmd.Parameters.AddWithValue("@p3", ls_ymd)
+            rkcmd.Parameters.AddWithValue("@p4", gs_Mastkubun)
+            rkcmd.Parameters.AddWithValue("@p5", ls_mstksu)
             rkcmd.Parameters.AddWithValue("@p6", ls_mojisyubetu)
             rkcmd.Parameters.AddWithValue("@p7", ls_handsyubetu)
-            rkcmd.Parameters.AddWithValue("@p8", li_rand)
-            rkcmd.Parameters.AddWithValue("@p9", ls_bangou)
-            rkcmd.Parameters.AddWithValue("@p10", ls_type)
+            rkcmd.Parameters.AddWithValue("@p8", gs_rand)
+            rkcmd.Parameters.AddWithValue("@p9", ls_tngnm)
+            rkcmd.Parameters.AddWithValue("@p10", ls_bunnm)
             rkcmd.Parameters.AddWithValue("@p11", ls_path)
             rkcmd.Parameters.AddWithValue("@p12", ld_taipjikan_mm)
-            rkcmd.Parameters.AddWithValue("@p13", ld_seikaikaisu)
-            rkcmd.Parameters.AddWithValue("@p14", ld_gokaikaisu)
-            rkcmd.Parameters.AddWithValue("@p15", ld_rosukaisu)
+            rkcmd.Parameters.AddWithValue("@p13", gi_SeikaiKaisu)
+            rkcmd.Parameters.AddWithValue("@p14", gi_GokaiKaisu)
+            rkcmd.Parameters.AddWithValue("@p15", gi_RosuKaisu)
             rkcmd.ExecuteNonQuery()
 
             Dim uzcmd As System.Data.SqlServerCe.SqlCeCommand
@@ -1022,7 +1011,7 @@ Public Class Form3
 
     End Sub
 
-    Private Sub Timer1_Tick_1(sender As System.Object, e As System.EventArgs) Handles Timer1.Tick
+    Private Sub Timer1_Tick(sender As System.Object, e As System.EventArgs) Handles Timer1.Tick
         Dim lo_now As Date
         Dim lo_ts As TimeSpan
         Dim myGraphics2 As Graphics
@@ -1039,7 +1028,7 @@ Public Class Form3
         lo_ts = lo_now.Subtract(D1_Start)
         ' Elapsed minutes, with seconds as a fraction: 2 min 30 s gives 2.5, 1 h 2 min gives 62.
         gi_JtaipHun = Int(lo_ts.TotalMinutes) + (lo_ts.Seconds / 60)
-        Label27.Text = Format(((gi_RuikeJikan / 60) + gi_JtaipHun), "00.0")
+        Label27.Text = Format(gi_RuikeJikan / 60 + gi_JtaipHun, "00.0")
         Label5.Text = Format(gi_JtaipHun, "00.0")
         ls_Seikai = ""
         ls_String = ""
@@ -1200,7 +1189,7 @@ Public Class Form3
                     gs_TaipLine = Mid(gs_TaipLine, 2, gi_TaipLine_mojisu - 1) & "  "
                     ls_Seikai = "･･"
                     gs_AtacLine = Mid(gs_AtacLine, 2, gi_TaipLine_mojisu - 1) & ls_Seikai
-                    gs_EnsyuString = Mid((gs_EnsyuString), 8, (gi_TaipLine_mojisu - 1) * 7) & Space(6) & "0" & Space(6) & "0"
+                    gs_EnsyuString = Mid(gs_EnsyuString, 8, (gi_TaipLine_mojisu - 1) * 7) & Space(6) & "0" & Space(6) & "0"
                     gi_TaipLine_mojisu = gi_TaipLine_mojisu + 1
                 End If
             Else
@@ -1208,7 +1197,7 @@ Public Class Form3
                 If DscbChak(Mid(gs_TaipLine, 1, 1)) = 1 Then
                     gs_TaipLine = Mid(gs_TaipLine, 3, gi_TaipLine_mojisu - 1) & "  "
                     ls_Seikai = "･･"
-                    gs_EnsyuString = Mid((gs_EnsyuString), 15, (gi_TaipLine_mojisu - 1) * 7) & Space(6) & "0" & Space(6) & "0"
+                    gs_EnsyuString = Mid(gs_EnsyuString, 15, (gi_TaipLine_mojisu - 1) * 7) & Space(6) & "0" & Space(6) & "0"
                     gs_AtacLine = Mid(gs_AtacLine, 3, gi_TaipLine_mojisu - 2) & ls_Seikai
                 Else
                     ls_Seikai = "・"
@@ -1221,7 +1210,7 @@ Public Class Form3
 
             If DscbChak(Mid(gs_EnsyuTbl(gi_MotoPoint), gi_EnsyuTbl_Point, 1)) = 1 Then
                 If DscbChak(Mid(gs_TaipLine, 1, 1)) = 1 Then
-                    gs_TaipLine = Mid(gs_TaipLine, 2, gi_TaipLine_mojisu - 1) & Mid((gs_EnsyuTbl(gi_MotoPoint)), gi_EnsyuTbl_Point, 1)
+                    gs_TaipLine = Mid(gs_TaipLine, 2, gi_TaipLine_mojisu - 1) & Mid(gs_EnsyuTbl(gi_MotoPoint), gi_EnsyuTbl_Point, 1)
                     ls_Seikai = "!"
                     gs_AtacLine = Mid(gs_AtacLine, 2, gi_TaipLine_mojisu - 1) & ls_Seikai
                     gs_EnsyuString = Mid(gs_EnsyuString, 8, (gi_TaipLine_mojisu - 1) * 7) & Microsoft.VisualBasic.Right("000" & gi_MotoPoint, 3) & Microsoft.VisualBasic.Right("000" & gi_EnsyuTbl_Point, 3) & "1"
@@ -1230,25 +1219,25 @@ Public Class Form3
                     ' column leaves. Two half-width columns are appended and the count rises by
                     ' one. If the entry has no next character, the second column is a blank.
                     If gi_EnsyuTbl_Point + 1 > Len(gs_EnsyuTbl(gi_MotoPoint)) Then
-                        gs_TaipLine = Mid(gs_TaipLine, 2, gi_TaipLine_mojisu - 1) & Mid((gs_EnsyuTbl(gi_MotoPoint) & " "), gi_EnsyuTbl_Point, 2)
+                        gs_TaipLine = Mid(gs_TaipLine, 2, gi_TaipLine_mojisu - 1) & Mid(gs_EnsyuTbl(gi_MotoPoint) & " ", gi_EnsyuTbl_Point, 2)
                         ls_Seikai = "!･"
                         gs_AtacLine = Mid(gs_AtacLine, 2, gi_TaipLine_mojisu - 1) & ls_Seikai
-                        gs_EnsyuString = Mid((gs_EnsyuString), 8, (gi_TaipLine_mojisu - 1) * 7) & Microsoft.VisualBasic.Right("000" & gi_MotoPoint, 3) & Microsoft.VisualBasic.Right("000" & gi_EnsyuTbl_Point, 3) & "1" _
+                        gs_EnsyuString = Mid(gs_EnsyuString, 8, (gi_TaipLine_mojisu - 1) * 7) & Microsoft.VisualBasic.Right("000" & gi_MotoPoint, 3) & Microsoft.VisualBasic.Right("000" & gi_EnsyuTbl_Point, 3) & "1" _
                                        & Space(6) & "0"
                         gi_TaipLine_mojisu = gi_TaipLine_mojisu + 1
 
                     Else
-                        gs_TaipLine = Mid(gs_TaipLine, 2, gi_TaipLine_mojisu - 1) & Mid((gs_EnsyuTbl(gi_MotoPoint) & " "), gi_EnsyuTbl_Point, 2)
+                        gs_TaipLine = Mid(gs_TaipLine, 2, gi_TaipLine_mojisu - 1) & Mid(gs_EnsyuTbl(gi_MotoPoint) & " ", gi_EnsyuTbl_Point, 2)
                         If Mid(gs_EnsyuTbl(gi_MotoPoint) & " ", gi_EnsyuTbl_Point + 1, 2) = " " Then
                             ls_Seikai = "!･"
-                            gs_EnsyuString = Mid((gs_EnsyuString), 8, (gi_TaipLine_mojisu - 1) * 7) & Microsoft.VisualBasic.Right("000" & gi_MotoPoint, 3) & Microsoft.VisualBasic.Right("000" & gi_EnsyuTbl_Point, 3) & "1" _
+                            gs_EnsyuString = Mid(gs_EnsyuString, 8, (gi_TaipLine_mojisu - 1) * 7) & Microsoft.VisualBasic.Right("000" & gi_MotoPoint, 3) & Microsoft.VisualBasic.Right("000" & gi_EnsyuTbl_Point, 3) & "1" _
                                           & Space(6) & "0"
                         Else
                             ' Both half-width characters are pending, so two cells are written,
                             ' the second with the position plus one, and the next tick goes on
                             ' after the second.
                             ls_Seikai = "!!"
-                            gs_EnsyuString = Mid((gs_EnsyuString), 8, (gi_TaipLine_mojisu - 1) * 7) & Microsoft.VisualBasic.Right("000" & gi_MotoPoint, 3) & Microsoft.VisualBasic.Right("000" & gi_EnsyuTbl_Point, 3) & "1" _
+                            gs_EnsyuString = Mid(gs_EnsyuString, 8, (gi_TaipLine_mojisu - 1) * 7) & Microsoft.VisualBasic.Right("000" & gi_MotoPoint, 3) & Microsoft.VisualBasic.Right("000" & gi_EnsyuTbl_Point, 3) & "1" _
                                           & Microsoft.VisualBasic.Right("000" & gi_MotoPoint, 3) & Microsoft.VisualBasic.Right("000" & gi_EnsyuTbl_Point + 1, 3) & "1"
                             gi_EnsyuTbl_Point = gi_EnsyuTbl_Point + 1
                         End If
@@ -1261,16 +1250,16 @@ Public Class Form3
                 ' character enters while a half-width one leaves. Two half-width columns are
                 ' dropped and the column count falls by one, so the drawn line keeps its width.
                 If DscbChak(Mid(gs_TaipLine, 1, 1)) = 1 Then
-                    gs_TaipLine = Mid(gs_TaipLine, 3, gi_TaipLine_mojisu - 2) & Mid((gs_EnsyuTbl(gi_MotoPoint)), gi_EnsyuTbl_Point, 1)
-                    gs_EnsyuString = Mid((gs_EnsyuString), 15, (gi_TaipLine_mojisu - 2) * 7) & Microsoft.VisualBasic.Right("000" & gi_MotoPoint, 3) & Microsoft.VisualBasic.Right("000" & gi_EnsyuTbl_Point, 3) & "1"
+                    gs_TaipLine = Mid(gs_TaipLine, 3, gi_TaipLine_mojisu - 2) & Mid(gs_EnsyuTbl(gi_MotoPoint), gi_EnsyuTbl_Point, 1)
+                    gs_EnsyuString = Mid(gs_EnsyuString, 15, (gi_TaipLine_mojisu - 2) * 7) & Microsoft.VisualBasic.Right("000" & gi_MotoPoint, 3) & Microsoft.VisualBasic.Right("000" & gi_EnsyuTbl_Point, 3) & "1"
                     ls_Seikai = "！"
                     gs_AtacLine = Mid(gs_AtacLine, 3, gi_TaipLine_mojisu - 2) & ls_Seikai
                     gi_TaipLine_mojisu = gi_TaipLine_mojisu - 1
                 Else
-                    gs_TaipLine = Mid(gs_TaipLine, 2, gi_TaipLine_mojisu - 1) & Mid((gs_EnsyuTbl(gi_MotoPoint)), gi_EnsyuTbl_Point, 1)
+                    gs_TaipLine = Mid(gs_TaipLine, 2, gi_TaipLine_mojisu - 1) & Mid(gs_EnsyuTbl(gi_MotoPoint), gi_EnsyuTbl_Point, 1)
                     ls_Seikai = "！"
                     gs_AtacLine = Mid(gs_AtacLine, 2, gi_TaipLine_mojisu - 1) & ls_Seikai
-                    gs_EnsyuString = Mid((gs_EnsyuString), 8, (gi_TaipLine_mojisu - 1) * 7) & Microsoft.VisualBasic.Right("000" & gi_MotoPoint, 3) & Microsoft.VisualBasic.Right("000" & gi_EnsyuTbl_Point, 3) & "1"
+                    gs_EnsyuString = Mid(gs_EnsyuString, 8, (gi_TaipLine_mojisu - 1) * 7) & Microsoft.VisualBasic.Right("000" & gi_MotoPoint, 3) & Microsoft.VisualBasic.Right("000" & gi_EnsyuTbl_Point, 3) & "1"
                 End If
             End If
         End If
@@ -1296,24 +1285,20 @@ Public Class Form3
                 Select Case gi_yomisw
                     Case 1
                         If Mid(gs_EnsyuString, 1 + li_jyuudann * 7 + 6, 1) = "1" Then
-                            Dim TbrushRed As Brush = Brushes.Red
-                            myGraphics4.DrawString(gs_EnsyuTbl_roma(Mid(gs_EnsyuString, 1 + li_jyuudann * 7, 3)), myFont1, TbrushRed, 0 + (lk_len), 0)
+                            myGraphics4.DrawString(gs_EnsyuTbl_roma(Mid(gs_EnsyuString, 1 + li_jyuudann * 7, 3)), myFont1, Brushes.Red, lk_len, 0)
 
                         Else
-                            Dim TbrushBlue As Brush = Brushes.Blue
-                            myGraphics4.DrawString(gs_EnsyuTbl_roma(Mid(gs_EnsyuString, 1 + li_jyuudann * 7, 3)), myFont1, TbrushBlue, 0 + (lk_len), 0)
+                            myGraphics4.DrawString(gs_EnsyuTbl_roma(Mid(gs_EnsyuString, 1 + li_jyuudann * 7, 3)), myFont1, Brushes.Blue, lk_len, 0)
                         End If
                         ' The x offset grows by 20 px per romaji character plus one gap. "kyou"
                         ' moves the next hint by (4+1)*20 = 100 px.
                         lk_len = lk_len + ((Len(gs_EnsyuTbl_roma(Mid(gs_EnsyuString, 1 + li_jyuudann * 7, 3))) + 1) * 20)
                     Case 2
                         If Mid(gs_EnsyuString, 1 + li_jyuudann * 7 + 6, 1) = "1" Then
-                            Dim TbrushRed As Brush = Brushes.Red
-                            myGraphics4.DrawString(gs_EnsyuTbl_yomi(Mid(gs_EnsyuString, 1 + li_jyuudann * 7, 3)), myFont1, TbrushRed, 0 + (lk_len), 0)
+                            myGraphics4.DrawString(gs_EnsyuTbl_yomi(Mid(gs_EnsyuString, 1 + li_jyuudann * 7, 3)), myFont1, Brushes.Red, lk_len, 0)
 
                         Else
-                            Dim TbrushBlue As Brush = Brushes.Blue
-                            myGraphics4.DrawString(gs_EnsyuTbl_yomi(Mid(gs_EnsyuString, 1 + li_jyuudann * 7, 3)), myFont1, TbrushBlue, 0 + (lk_len), 0)
+                            myGraphics4.DrawString(gs_EnsyuTbl_yomi(Mid(gs_EnsyuString, 1 + li_jyuudann * 7, 3)), myFont1, Brushes.Blue, lk_len, 0)
                         End If
                         ' Kana are wider, so each counts 30 px. "かんじ" moves the next hint by
                         ' (3+1)*30 = 120 px.
@@ -1655,9 +1640,8 @@ Public Class Form3
                 gs_EnsyuTbl_roma(li_ix) = ""
                 For li_ix2 = 1 To Len(gs_EnsyuTbl_yomi(li_ix))
                     lk_henkansw = 0
-                    ' The bounds 66 and 76 are the last indexes of lr_moji1 and lr_moji3. lr_moji2
-                    ' and lr_moji4 must stay in the same order as their partners.
-                    For li_ix3 = 0 To 66
+                    ' lr_moji2 and lr_moji4 must stay in the same order as their partners.
+                    For li_ix3 = 0 To UBound(lr_moji1)
 
 
                         ' A trailing space is appended so a two-character read at the last kana
@@ -1671,7 +1655,7 @@ Public Class Form3
                         End If
                     Next
                     If lk_henkansw = 0 Then
-                        For li_ix3 = 0 To 76
+                        For li_ix3 = 0 To UBound(lr_moji3)
 
                             If Mid(gs_EnsyuTbl_yomi(li_ix) & " ", li_ix2, 1) = lr_moji3(li_ix3) Then
                                 gs_EnsyuTbl_roma(li_ix) = gs_EnsyuTbl_roma(li_ix) & lr_moji4(li_ix3)

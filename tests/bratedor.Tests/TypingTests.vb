@@ -7,7 +7,7 @@ Public Class TypingTests
     End Function
 
     Private Sub Tick()
-        Raise(Forms.Form3, "Timer1_Tick_1")
+        Raise(Forms.Form3, "Timer1_Tick")
     End Sub
 
     ''' <summary>Decides a new user and steps to the given exercise of the copied master.</summary>
