@@ -35,13 +35,13 @@ Public Class Form5
         'oｰoｰoｰoｰoｰoｰoｰoｰoｰoｰoｰoｰoｰoｰoｰoｰoｰoｰoｰoｰoｰoｰ
         'oｰoｰoｰoｰoｰoｰoｰoｰoｰoｰoｰoｰoｰoｰoｰoｰoｰoｰoｰoｰoｰoｰ
         'oｰoｰoｰoｰoｰoｰoｰoｰoｰoｰoｰoｰoｰoｰoｰoｰoｰoｰoｰoｰoｰoｰ
-        '３．２．１．　座標軸を描く。
+        '座標軸を描く。
         g = PictureBox1.CreateGraphics
         g.Clear(Color.White)
         ' The origin is (100, 400); values are drawn upward by subtracting them from 400.
         g.DrawLine(New Pen(Color.Blue, 5), 100, 50, 100, 400)
         g.DrawLine(New Pen(Color.Blue, 5), 100, 400, 750, 400)
-        '３．２．２．　目盛を打つ。
+        '目盛を打つ。
         i = 0
         Do
             ' Str(i * 10 / 50) is i / 5 as text, which ends in "0" only when i is a multiple of
@@ -55,10 +55,10 @@ Public Class Form5
             End If
             i = i + 10
         Loop While i <= 350
-        '３．２．３．　縦軸の意味
+        '縦軸の意味
         g.DrawString("タイピング数", fnt, Brushes.Blue, 5, 5)
         g.DrawString("分×１０", fnt, Brushes.Black, 5, 18)
-        '３．２．４．　凡例
+        '凡例
         g.DrawLine(New Pen(Color.Black, 2), 380, 400 - 400 + 9, 395, 400 - 400 + 9)
         g.DrawString("タイピング" & vbCrLf & "時間", fnt, Brushes.Black, 400, 5)
 
@@ -78,8 +78,8 @@ Public Class Form5
         'oｰoｰoｰoｰoｰoｰoｰoｰoｰoｰoｰoｰoｰoｰoｰoｰoｰoｰoｰoｰoｰoｰ
         'oｰoｰoｰoｰoｰoｰoｰoｰoｰoｰoｰoｰoｰoｰoｰoｰoｰoｰoｰoｰoｰoｰ
         'oｰoｰoｰoｰoｰoｰoｰoｰoｰoｰoｰoｰoｰoｰoｰoｰoｰoｰoｰoｰoｰoｰ
-        '３．３．　棒グラフの作成
-        '３．３．１．　１日分の棒グラフの作成
+        '棒グラフの作成
+        '１日分の棒グラフの作成
         If dSet2.Tables("t_履歴").Rows.Count <= 42 Then
             ' With no rows, ki is -1 and the loop draws nothing.
             ki = dSet2.Tables("t_履歴").Rows.Count - 1
@@ -88,27 +88,27 @@ Public Class Form5
         End If
 
         For i = 0 To ki
-            '３．３．１．　１．　タイピング数（実行回数）
+            'タイピング数（実行回数）
             j = dSet2.Tables("t_履歴").Rows(i)(12)
             ' The bars of session i stand at x = 110, 113 and 116 plus 15 * i. At i = 41 the last
             ' bar is at x = 731, inside the axis end at 750. Heights are raw values in pixels, so
             ' only values up to 350 stay within the gridlines.
             g.DrawLine(New Pen(Color.Green, 3), 100 + 10 + i * 15, 400 - j, 100 + 10 + i * 15, 400 - 0)
-            '３．３．１．　２．　誤打数
+            '誤打数
             j = dSet2.Tables("t_履歴").Rows(i)(13)
             g.DrawLine(New Pen(Color.Red, 3), 100 + 13 + i * 15, 400 - j, 100 + 13 + i * 15, 400 - 0)
-            '３．３．１．　３．　ロス時間
+            'ロス時間
             j = dSet2.Tables("t_履歴").Rows(i)(14)
             g.DrawLine(New Pen(Color.YellowGreen, 3), 100 + 16 + i * 15, 400 - j, 100 + 16 + i * 15, 400 - 0)
-            '３．３．１．　４．　キー名
+            '実回数
             g.DrawString(dSet2.Tables("t_履歴").Rows(i)(1), fnt, Brushes.Brown, 100 + 5 + i * 15, 400 + 15, sf)
-            '３．３．１．　５．　登録日
+            '登録日
             g.DrawString(dSet2.Tables("t_履歴").Rows(i)(2), fnt, Brushes.Brown, 100 + 5 + i * 15, 400 + 15 + 35, sf)
-            '３．３．１．　６．　タイピング時間
+            'タイピング時間
             j = dSet2.Tables("t_履歴").Rows(i)(11) / 6
             ' The time line joins only sessions shown on this page.
             If i + 1 <= ki Then
-                '３．３．１．　６．　タイピング時間
+                'タイピング時間
                 ji = dSet2.Tables("t_履歴").Rows(i + 1)(11) / 6
                 ' Joins the top of session i's time point to session i + 1's, both at x = 116 + 15
                 ' * i.
@@ -148,12 +148,12 @@ Public Class Form5
         'oｰoｰoｰoｰoｰoｰoｰoｰoｰoｰoｰoｰoｰoｰoｰoｰoｰoｰoｰoｰoｰoｰ
         'oｰoｰoｰoｰoｰoｰoｰoｰoｰoｰoｰoｰoｰoｰoｰoｰoｰoｰoｰoｰoｰoｰ
         'oｰoｰoｰoｰoｰoｰoｰoｰoｰoｰoｰoｰoｰoｰoｰoｰoｰoｰoｰoｰoｰoｰ
-        '３．２．１．　座標軸を描く。
+        '座標軸を描く。
         g = PictureBox1.CreateGraphics
         g.Clear(Color.White)
         g.DrawLine(New Pen(Color.Blue, 5), 100, 50, 100, 400)
         g.DrawLine(New Pen(Color.Blue, 5), 100, 400, 750, 400)
-        '３．２．２．　目盛を打つ。
+        '目盛を打つ。
         i = 0
         Do
             If Microsoft.VisualBasic.Right(Str(i * 10 / 50), 1) = "0" Then
@@ -164,10 +164,10 @@ Public Class Form5
             End If
             i = i + 10
         Loop While i <= 350
-        '３．２．３．　縦軸の意味
+        '縦軸の意味
         g.DrawString("タイピング数", fnt, Brushes.Blue, 5, 5)
         g.DrawString("分×１０", fnt, Brushes.Black, 5, 18)
-        '３．２．４．　凡例
+        '凡例
         g.DrawLine(New Pen(Color.Black, 2), 380, 400 - 400 + 9, 395, 400 - 400 + 9)
         g.DrawString("タイピング" & vbCrLf & "時間", fnt, Brushes.Black, 400, 5)
 
@@ -187,8 +187,8 @@ Public Class Form5
         'oｰoｰoｰoｰoｰoｰoｰoｰoｰoｰoｰoｰoｰoｰoｰoｰoｰoｰoｰoｰoｰoｰ
         'oｰoｰoｰoｰoｰoｰoｰoｰoｰoｰoｰoｰoｰoｰoｰoｰoｰoｰoｰoｰoｰoｰ
         'oｰoｰoｰoｰoｰoｰoｰoｰoｰoｰoｰoｰoｰoｰoｰoｰoｰoｰoｰoｰoｰoｰ
-        '３．３．　棒グラフの作成
-        '３．３．１．　１日分の棒グラフの作成
+        '棒グラフの作成
+        '１日分の棒グラフの作成
         gi_start = gi_start - 42
         If gi_start < 0 Then
             gi_start = 0
@@ -201,24 +201,24 @@ Public Class Form5
         End If
 
         For i = 0 To ki
-            '３．３．１．　１．　タイピング数（実行回数）
+            'タイピング数（実行回数）
             j = dSet2.Tables("t_履歴").Rows(i + gi_start)(12)
             g.DrawLine(New Pen(Color.Green, 3), 100 + 10 + i * 15, 400 - j, 100 + 10 + i * 15, 400 - 0)
-            '３．３．１．　２．　誤打数
+            '誤打数
             j = dSet2.Tables("t_履歴").Rows(i + gi_start)(13)
             g.DrawLine(New Pen(Color.Red, 3), 100 + 13 + i * 15, 400 - j, 100 + 13 + i * 15, 400 - 0)
-            '３．３．１．　３．　ロス時間
+            'ロス時間
             j = dSet2.Tables("t_履歴").Rows(i + gi_start)(14)
             g.DrawLine(New Pen(Color.YellowGreen, 3), 100 + 16 + i * 15, 400 - j, 100 + 16 + i * 15, 400 - 0)
-            '３．３．１．　４．　キー名
+            '実回数
             g.DrawString(dSet2.Tables("t_履歴").Rows(i + gi_start)(1), fnt, Brushes.Brown, 100 + 5 + i * 15, 400 + 15, sf)
-            '３．３．１．　５．　登録日
+            '登録日
             g.DrawString(dSet2.Tables("t_履歴").Rows(i + gi_start)(2), fnt, Brushes.Brown, 100 + 5 + i * 15, 400 + 15 + 35, sf)
-            '３．３．１．　６．　タイピング時間
+            'タイピング時間
             j = dSet2.Tables("t_履歴").Rows(i + gi_start)(11) / 6
             ' The time line joins only sessions shown on this page.
             If i + 1 <= ki Then
-                '３．３．１．　６．　タイピング時間
+                'タイピング時間
                 ji = dSet2.Tables("t_履歴").Rows(i + 1 + gi_start)(11) / 6
                 g.DrawLine(New Pen(Color.Black, 2), 100 + 16 + i * 15, 400 - j, 100 + 16 + (i + 1) * 15, 400 - ji)
             End If
@@ -236,12 +236,12 @@ Public Class Form5
         'oｰoｰoｰoｰoｰoｰoｰoｰoｰoｰoｰoｰoｰoｰoｰoｰoｰoｰoｰoｰoｰoｰ
         'oｰoｰoｰoｰoｰoｰoｰoｰoｰoｰoｰoｰoｰoｰoｰoｰoｰoｰoｰoｰoｰoｰ
         'oｰoｰoｰoｰoｰoｰoｰoｰoｰoｰoｰoｰoｰoｰoｰoｰoｰoｰoｰoｰoｰoｰ
-        '３．２．１．　座標軸を描く。
+        '座標軸を描く。
         g = PictureBox1.CreateGraphics
         g.Clear(Color.White)
         g.DrawLine(New Pen(Color.Blue, 5), 100, 50, 100, 400)
         g.DrawLine(New Pen(Color.Blue, 5), 100, 400, 750, 400)
-        '３．２．２．　目盛を打つ。
+        '目盛を打つ。
         i = 0
         Do
             If Microsoft.VisualBasic.Right(Str(i * 10 / 50), 1) = "0" Then
@@ -252,10 +252,10 @@ Public Class Form5
             End If
             i = i + 10
         Loop While i <= 350
-        '３．２．３．　縦軸の意味
+        '縦軸の意味
         g.DrawString("タイピング数", fnt, Brushes.Blue, 5, 5)
         g.DrawString("分×１０", fnt, Brushes.Black, 5, 18)
-        '３．２．４．　凡例
+        '凡例
         g.DrawLine(New Pen(Color.Black, 2), 380, 400 - 400 + 9, 395, 400 - 400 + 9)
         g.DrawString("タイピング" & vbCrLf & "時間", fnt, Brushes.Black, 400, 5)
 
@@ -275,8 +275,8 @@ Public Class Form5
         'oｰoｰoｰoｰoｰoｰoｰoｰoｰoｰoｰoｰoｰoｰoｰoｰoｰoｰoｰoｰoｰoｰ
         'oｰoｰoｰoｰoｰoｰoｰoｰoｰoｰoｰoｰoｰoｰoｰoｰoｰoｰoｰoｰoｰoｰ
         'oｰoｰoｰoｰoｰoｰoｰoｰoｰoｰoｰoｰoｰoｰoｰoｰoｰoｰoｰoｰoｰoｰ
-        '３．３．　棒グラフの作成
-        '３．３．１．　１日分の棒グラフの作成
+        '棒グラフの作成
+        '１日分の棒グラフの作成
         If dSet2.Tables("t_履歴").Rows.Count - 42 - gi_start > 0 Then
             gi_start = gi_start + 42
         End If
@@ -287,23 +287,23 @@ Public Class Form5
         If ki > 41 Then ki = 41
 
         For i = 0 To ki
-            '３．３．１．　１．　タイピング数（実行回数）
+            'タイピング数（実行回数）
             j = dSet2.Tables("t_履歴").Rows(i + gi_start)(12)
             g.DrawLine(New Pen(Color.Green, 3), 100 + 10 + i * 15, 400 - j, 100 + 10 + i * 15, 400 - 0)
-            '３．３．１．　２．　誤打数
+            '誤打数
             j = dSet2.Tables("t_履歴").Rows(i + gi_start)(13)
             g.DrawLine(New Pen(Color.Red, 3), 100 + 13 + i * 15, 400 - j, 100 + 13 + i * 15, 400 - 0)
-            '３．３．１．　３．　ロス時間
+            'ロス時間
             j = dSet2.Tables("t_履歴").Rows(i + gi_start)(14)
             g.DrawLine(New Pen(Color.YellowGreen, 3), 100 + 16 + i * 15, 400 - j, 100 + 16 + i * 15, 400 - 0)
-            '３．３．１．　４．　キー名
+            '実回数
             g.DrawString(dSet2.Tables("t_履歴").Rows(i + gi_start)(1), fnt, Brushes.Brown, 100 + 5 + i * 15, 400 + 15, sf)
-            '３．３．１．　５．　登録日
+            '登録日
             g.DrawString(dSet2.Tables("t_履歴").Rows(i + gi_start)(2), fnt, Brushes.Brown, 100 + 5 + i * 15, 400 + 15 + 35, sf)
-            '３．３．１．　６．　タイピング時間
+            'タイピング時間
             j = dSet2.Tables("t_履歴").Rows(i + gi_start)(11) / 6
             If i + 1 <= ki Then
-                '３．３．１．　６．　タイピング時間
+                'タイピング時間
                 ji = dSet2.Tables("t_履歴").Rows(i + 1 + gi_start)(11) / 6
                 g.DrawLine(New Pen(Color.Black, 2), 100 + 16 + i * 15, 400 - j, 100 + 16 + (i + 1) * 15, 400 - ji)
             End If
