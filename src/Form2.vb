@@ -130,7 +130,7 @@ Public Class Form2
                 AddParams(cmd, Wtext0, Wtext1, Wtext2, Wtext3, Wtext4, Wtext5, Wtext6, Wtext7, Wtext8, Wtext9, Wtext10, Wtext11, Wtext12)
                 cmd.ExecuteNonQuery()
 
-            Case "決　　定" '2015.487 add
+            Case "決　　定"
                 Wtext0 = ""
                 Wtext1 = ""
                 Wtext2 = ""
@@ -170,7 +170,7 @@ Public Class Form2
                 AddParams(cmd, Wtext0, Wtext1, Wtext2, Wtext3, Wtext4, Wtext5, Wtext6, Wtext7, Wtext8, Wtext9, Wtext10, Wtext11, Wtext12)
                 cmd.ExecuteNonQuery()
 
-                'フォームへ選択したマスタID、演習名、ネームを連携して表示させる　 '2015.487.1 change FROM HERE
+                'フォームへ選択したマスタID、演習名、ネームを連携して表示させる
                 Form1.Label6.Text = Me.Label5.Text
                 Form1.Label1.Text = Me.Label10.Text
                 Form1.Label8.Text = Me.Label14.Text
@@ -336,14 +336,12 @@ Public Class Form2
         End If
         Wtext4 += wkstr
 
-        '2015.487.1  add FROM HERE
         If Me.CheckBox27.Checked = True Then
             wkstr = "1"
         Else
             wkstr = "0"
         End If
         Wtext4 = Wtext4 + wkstr + "000"  'ぱ列の特殊キーの３つ
-        '2015.487.1 TO HERE
 
         Wtext5 = ""  '単長タイプ
         ' Three characters in this order: word list, long text, own file.
