@@ -226,10 +226,9 @@ Public Class Form6
 
     ''' <summary>
     ''' Fills the Form2 controls for one exercise. When s_flg is 0 the form is blanked for a new
-    ''' entry and the row index is ignored. Any other value reads row wk_i1 of t_マスタ. The parameter
-    ''' shadows the field of the same name, so each caller passes its own slot's row.
+    ''' entry and the row index is ignored. Any other value reads row wk_i of t_マスタ.
     ''' </summary>
-    Private Sub Form2Hensyu(ByVal wk_i1 As Integer, ByVal s_flg As Integer)
+    Private Sub Form2Hensyu(ByVal wk_i As Integer, ByVal s_flg As Integer)
         If s_flg = 0 Then
             Form2.CheckBox1.Checked = False
             Form2.CheckBox2.Checked = False
@@ -268,7 +267,7 @@ Public Class Form6
             Form2.Button1.Text = "新　　規"
         Else
             '==================  CheckBox1 ～ 5 設定
-            If dSet2.Tables("t_マスタ").Rows(wk_i1)(3) = "000000" Then
+            If dSet2.Tables("t_マスタ").Rows(wk_i)(3) = "000000" Then
                 Form2.CheckBox1.Checked = False
                 Form2.CheckBox2.Checked = False
                 Form2.CheckBox3.Checked = False
@@ -279,32 +278,32 @@ Public Class Form6
                 ' Column 3 is a string of "0"/"1" flags. Positions 1 to 6 map to CheckBox1 to 6.
                 ' Mid is 1-based and returns "" past the end of the string, so a short string
                 ' leaves the missing positions unchecked.
-                If Mid(dSet2.Tables("t_マスタ").Rows(wk_i1)(3), 1, 1) = "1" Then
+                If Mid(dSet2.Tables("t_マスタ").Rows(wk_i)(3), 1, 1) = "1" Then
                     Form2.CheckBox1.Checked = True
                 Else
                     Form2.CheckBox1.Checked = False
                 End If
-                If Mid(dSet2.Tables("t_マスタ").Rows(wk_i1)(3), 2, 1) = "1" Then
+                If Mid(dSet2.Tables("t_マスタ").Rows(wk_i)(3), 2, 1) = "1" Then
                     Form2.CheckBox2.Checked = True
                 Else
                     Form2.CheckBox2.Checked = False
                 End If
-                If Mid(dSet2.Tables("t_マスタ").Rows(wk_i1)(3), 3, 1) = "1" Then
+                If Mid(dSet2.Tables("t_マスタ").Rows(wk_i)(3), 3, 1) = "1" Then
                     Form2.CheckBox3.Checked = True
                 Else
                     Form2.CheckBox3.Checked = False
                 End If
-                If Mid(dSet2.Tables("t_マスタ").Rows(wk_i1)(3), 4, 1) = "1" Then
+                If Mid(dSet2.Tables("t_マスタ").Rows(wk_i)(3), 4, 1) = "1" Then
                     Form2.CheckBox4.Checked = True
                 Else
                     Form2.CheckBox4.Checked = False
                 End If
-                If Mid(dSet2.Tables("t_マスタ").Rows(wk_i1)(3), 5, 1) = "1" Then
+                If Mid(dSet2.Tables("t_マスタ").Rows(wk_i)(3), 5, 1) = "1" Then
                     Form2.CheckBox5.Checked = True
                 Else
                     Form2.CheckBox5.Checked = False
                 End If
-                If Mid(dSet2.Tables("t_マスタ").Rows(wk_i1)(3), 6, 1) = "1" Then
+                If Mid(dSet2.Tables("t_マスタ").Rows(wk_i)(3), 6, 1) = "1" Then
                     Form2.CheckBox6.Checked = True
                 Else
                     Form2.CheckBox6.Checked = False
@@ -312,7 +311,7 @@ Public Class Form6
             End If
 
             '==================   CheckBox7 ～ 22 設定
-            If dSet2.Tables("t_マスタ").Rows(wk_i1)(4) = "00000000000000000000" Then
+            If dSet2.Tables("t_マスタ").Rows(wk_i)(4) = "00000000000000000000" Then
                 Form2.CheckBox7.Checked = False
                 Form2.CheckBox8.Checked = False
                 Form2.CheckBox9.Checked = False
@@ -334,87 +333,87 @@ Public Class Form6
             Else
 
                 ' Column 4 positions 1 to 16 map in order to CheckBox7 through CheckBox22, position 17 to CheckBox27.
-                If Mid(dSet2.Tables("t_マスタ").Rows(wk_i1)(4), 1, 1) = "1" Then
+                If Mid(dSet2.Tables("t_マスタ").Rows(wk_i)(4), 1, 1) = "1" Then
                     Form2.CheckBox7.Checked = True
                 Else
                     Form2.CheckBox7.Checked = False
                 End If
-                If Mid(dSet2.Tables("t_マスタ").Rows(wk_i1)(4), 2, 1) = "1" Then
+                If Mid(dSet2.Tables("t_マスタ").Rows(wk_i)(4), 2, 1) = "1" Then
                     Form2.CheckBox8.Checked = True
                 Else
                     Form2.CheckBox8.Checked = False
                 End If
-                If Mid(dSet2.Tables("t_マスタ").Rows(wk_i1)(4), 3, 1) = "1" Then
+                If Mid(dSet2.Tables("t_マスタ").Rows(wk_i)(4), 3, 1) = "1" Then
                     Form2.CheckBox9.Checked = True
                 Else
                     Form2.CheckBox9.Checked = False
                 End If
-                If Mid(dSet2.Tables("t_マスタ").Rows(wk_i1)(4), 4, 1) = "1" Then
+                If Mid(dSet2.Tables("t_マスタ").Rows(wk_i)(4), 4, 1) = "1" Then
                     Form2.CheckBox10.Checked = True
                 Else
                     Form2.CheckBox10.Checked = False
                 End If
-                If Mid(dSet2.Tables("t_マスタ").Rows(wk_i1)(4), 5, 1) = "1" Then
+                If Mid(dSet2.Tables("t_マスタ").Rows(wk_i)(4), 5, 1) = "1" Then
                     Form2.CheckBox11.Checked = True
                 Else
                     Form2.CheckBox11.Checked = False
                 End If
-                If Mid(dSet2.Tables("t_マスタ").Rows(wk_i1)(4), 6, 1) = "1" Then
+                If Mid(dSet2.Tables("t_マスタ").Rows(wk_i)(4), 6, 1) = "1" Then
                     Form2.CheckBox12.Checked = True
                 Else
                     Form2.CheckBox12.Checked = False
                 End If
-                If Mid(dSet2.Tables("t_マスタ").Rows(wk_i1)(4), 7, 1) = "1" Then
+                If Mid(dSet2.Tables("t_マスタ").Rows(wk_i)(4), 7, 1) = "1" Then
                     Form2.CheckBox13.Checked = True
                 Else
                     Form2.CheckBox13.Checked = False
                 End If
-                If Mid(dSet2.Tables("t_マスタ").Rows(wk_i1)(4), 8, 1) = "1" Then
+                If Mid(dSet2.Tables("t_マスタ").Rows(wk_i)(4), 8, 1) = "1" Then
                     Form2.CheckBox14.Checked = True
                 Else
                     Form2.CheckBox14.Checked = False
                 End If
-                If Mid(dSet2.Tables("t_マスタ").Rows(wk_i1)(4), 9, 1) = "1" Then
+                If Mid(dSet2.Tables("t_マスタ").Rows(wk_i)(4), 9, 1) = "1" Then
                     Form2.CheckBox15.Checked = True
                 Else
                     Form2.CheckBox15.Checked = False
                 End If
-                If Mid(dSet2.Tables("t_マスタ").Rows(wk_i1)(4), 10, 1) = "1" Then
+                If Mid(dSet2.Tables("t_マスタ").Rows(wk_i)(4), 10, 1) = "1" Then
                     Form2.CheckBox16.Checked = True
                 Else
                     Form2.CheckBox16.Checked = False
                 End If
-                If Mid(dSet2.Tables("t_マスタ").Rows(wk_i1)(4), 11, 1) = "1" Then
+                If Mid(dSet2.Tables("t_マスタ").Rows(wk_i)(4), 11, 1) = "1" Then
                     Form2.CheckBox17.Checked = True
                 Else
                     Form2.CheckBox17.Checked = False
                 End If
-                If Mid(dSet2.Tables("t_マスタ").Rows(wk_i1)(4), 12, 1) = "1" Then
+                If Mid(dSet2.Tables("t_マスタ").Rows(wk_i)(4), 12, 1) = "1" Then
                     Form2.CheckBox18.Checked = True
                 Else
                     Form2.CheckBox18.Checked = False
                 End If
-                If Mid(dSet2.Tables("t_マスタ").Rows(wk_i1)(4), 13, 1) = "1" Then
+                If Mid(dSet2.Tables("t_マスタ").Rows(wk_i)(4), 13, 1) = "1" Then
                     Form2.CheckBox19.Checked = True
                 Else
                     Form2.CheckBox19.Checked = False
                 End If
-                If Mid(dSet2.Tables("t_マスタ").Rows(wk_i1)(4), 14, 1) = "1" Then
+                If Mid(dSet2.Tables("t_マスタ").Rows(wk_i)(4), 14, 1) = "1" Then
                     Form2.CheckBox20.Checked = True
                 Else
                     Form2.CheckBox20.Checked = False
                 End If
-                If Mid(dSet2.Tables("t_マスタ").Rows(wk_i1)(4), 15, 1) = "1" Then
+                If Mid(dSet2.Tables("t_マスタ").Rows(wk_i)(4), 15, 1) = "1" Then
                     Form2.CheckBox21.Checked = True
                 Else
                     Form2.CheckBox21.Checked = False
                 End If
-                If Mid(dSet2.Tables("t_マスタ").Rows(wk_i1)(4), 16, 1) = "1" Then
+                If Mid(dSet2.Tables("t_マスタ").Rows(wk_i)(4), 16, 1) = "1" Then
                     Form2.CheckBox22.Checked = True
                 Else
                     Form2.CheckBox22.Checked = False
                 End If
-                If Mid(dSet2.Tables("t_マスタ").Rows(wk_i1)(4), 17, 1) = "1" Then
+                If Mid(dSet2.Tables("t_マスタ").Rows(wk_i)(4), 17, 1) = "1" Then
                     Form2.CheckBox27.Checked = True
                 Else
                     Form2.CheckBox27.Checked = False
@@ -422,26 +421,26 @@ Public Class Form6
             End If
 
             '''''----------------------- Checkbox 23
-            If Mid(dSet2.Tables("t_マスタ").Rows(wk_i1)(5), 1, 1) = "1" Then
+            If Mid(dSet2.Tables("t_マスタ").Rows(wk_i)(5), 1, 1) = "1" Then
                 Form2.CheckBox23.Checked = True
-                Form2.ComboBox1.Text = dSet2.Tables("t_マスタ").Rows(wk_i1)(6)
+                Form2.ComboBox1.Text = dSet2.Tables("t_マスタ").Rows(wk_i)(6)
             Else
                 Form2.CheckBox23.Checked = False
             End If
-            If Mid(dSet2.Tables("t_マスタ").Rows(wk_i1)(5), 2, 1) = "1" Then
+            If Mid(dSet2.Tables("t_マスタ").Rows(wk_i)(5), 2, 1) = "1" Then
                 Form2.CheckBox24.Checked = True
-                Form2.ComboBox2.Text = dSet2.Tables("t_マスタ").Rows(wk_i1)(7)
+                Form2.ComboBox2.Text = dSet2.Tables("t_マスタ").Rows(wk_i)(7)
             Else
                 Form2.CheckBox24.Checked = False
             End If
-            If Mid(dSet2.Tables("t_マスタ").Rows(wk_i1)(5), 3, 1) = "1" Then
+            If Mid(dSet2.Tables("t_マスタ").Rows(wk_i)(5), 3, 1) = "1" Then
                 Form2.CheckBox25.Checked = True
-                Form2.TextBox1.Text = dSet2.Tables("t_マスタ").Rows(wk_i1)(8)
+                Form2.TextBox1.Text = dSet2.Tables("t_マスタ").Rows(wk_i)(8)
             Else
                 Form2.CheckBox25.Checked = False
             End If
 
-            If dSet2.Tables("t_マスタ").Rows(wk_i1)(9) = "1" Then
+            If dSet2.Tables("t_マスタ").Rows(wk_i)(9) = "1" Then
                 Form2.CheckBox26.Checked = True
             Else
                 Form2.CheckBox26.Checked = False
@@ -449,11 +448,11 @@ Public Class Form6
 
             ' Column 11 goes straight into Value. NumericUpDown throws ArgumentOutOfRangeException
             ' if the stored number is outside its Minimum..Maximum.
-            Form2.NumericUpDown2.Value = dSet2.Tables("t_マスタ").Rows(wk_i1)(11)
+            Form2.NumericUpDown2.Value = dSet2.Tables("t_マスタ").Rows(wk_i)(11)
 
             ' Column 12 picks one of three radio buttons by value 0, 1 or 2. Any other value
             ' leaves the radio buttons as they were.
-            Select Case dSet2.Tables("t_マスタ").Rows(wk_i1)(12)
+            Select Case dSet2.Tables("t_マスタ").Rows(wk_i)(12)
                 Case 0
                     Form2.RadioButton14.Checked = True
                 Case 1
