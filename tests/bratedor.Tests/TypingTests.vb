@@ -75,13 +75,14 @@ Public Class TypingTests
 
         ' An hour and two and a half minutes on, past the planned minute: the end sound plays once.
         Dim started As Reflection.FieldInfo = GetType(Global.bratedor.Form3).GetField("D1_Start", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
-        started.SetValue(Forms.Form3, Now.AddSeconds(-3750))
+        Dim start As Date = Now.AddSeconds(-3750)
+        started.SetValue(Forms.Form3, start)
         Tick()
         Assert.Equal(1, Field(Forms.Form3, "gi_TaipEnd"))
         Raise(Forms.Form3, "Button2_Click")
 
         Dim session As Object() = Query("SELECT * FROM rkTBL").Rows(0).ItemArray
-        Assert.Equal({"はなこ", "001", Now.ToString("yyyyMMdd"), "1", "0001", "10000", "100", "0", "", "", ""}, session.Take(11))
+        Assert.Equal({"はなこ", "001", start.ToString("yyyyMMdd"), "1", "0001", "10000", "100", "0", "", "", ""}, session.Take(11))
         Assert.InRange(CDbl(session(11)), 3750, 3752)
         Assert.Equal({1L, 0L, 0L}, session.Skip(12))
         Assert.Equal({"はなこ", "0001", "001", 1L}, Query("SELECT * FROM uzTBL").Rows(0).ItemArray)
